@@ -1,0 +1,116 @@
+Option Strict Off
+Option Explicit On
+Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
+Partial Module modStrings
+Private Const S_OK As Short = 0
+
+'Windows API would go here
+Private Declare Function CoCreateGuid Lib "OLE32.DLL" (ByRef pGuid As GUID) As Integer
+
+Private Structure GUID
+    Dim Data1 As Integer
+    Dim Data2 As Short
+    Dim Data3 As Short
+    <VBFixedArray(7)> Dim Data4() As Byte
+
+    Public Sub Initialize()
+        ReDim Data4(7)
+    End Sub
+End Structure
+
+Public Function GetGUID() As String
+
+Dim GuidValue As GUID
+Dim Ret As Integer
+Dim strN1 As String
+Dim strN2 As String
+Dim strN3 As String
+Dim strN4 As String
+Dim strSingleField As String
+Dim strGUID As String
+Dim idx As Short
+Dim Temp As String
+Dim LeadingZero As Short
+Dim ExpectedLen As Short
+
+    On Error GoTo GUIDError
+    Ret = CoCreateGuid(GuidValue)
+    If Ret = S_OK Then
+        strGUID = ""
+        strN1 = Hex(GuidValue.Data1)
+        LeadingZero = Len(strN1)
+        ExpectedLen = 2 * Len(GuidValue.Data1)
+        strN1 = LeadingZeros(ExpectedLen, LeadingZero) & strN1
+
+        strN2 = Hex(GuidValue.Data2)
+        LeadingZero = Len(strN2)
+        ExpectedLen = 2 * Len(GuidValue.Data2)
+        strN2 = LeadingZeros(ExpectedLen, LeadingZero) & Trim$(strN2)
+
+        strN3 = Hex(GuidValue.Data3)
+        LeadingZero = Len(strN3)
+        ExpectedLen = 2 * Len(GuidValue.Data3)
+        strN3 = LeadingZeros(ExpectedLen, LeadingZero) & Trim$(strN3)
+        strSingleField = strN1 & strN2 & strN3
+
+        For idx = 0 To 7
+            Temp = Hex(GuidValue.Data4(idx))
+            strN4 = strN4 & VB6.Format(Temp, "00")
+        Next
+
+        strGUID = strSingleField & strN4
+    Else
+        strGUID = "00000000"
+    End If
+    GetGUID = strGUID
+    Exit Function
+GUIDError:
+    GetGUID = "00000000"
+End Function
+
+Public Function LeadingZeros(ByRef ExpectedLen As Short, ByRef ActualLen As Short) As String
+Dim NumberOfZeros As Short
+
+    NumberOfZeros = ExpectedLen - ActualLen
+    LeadingZeros = New String("0", NumberOfZeros)
+End Function
+
+Public Function SetSubStringValue(ByVal Data As String, ByVal StartTag As String, ByVal EndTag As String, ByVal Value As String) As String
+Dim Location As Short
+Dim StartLocation As Short
+Dim Result As String
+Dim ReturnValue As String
+Dim OldTagValue As String
+
+    ReturnValue = ""
+    'Find the location of the start tag
+    Location = InStr(1, Data, StartTag, CompareMethod.Text)
+    If Location = 0 Then
+        Result = Data
+    Else
+        'Calculate where the value should begin
+        StartLocation = Location + Len(StartTag)
+        OldTagValue = GetSubString(Data, StartTag, EndTag)
+        ReturnValue = Left(Data, StartLocation - 1)
+        ReturnValue = ReturnValue & Value
+        ReturnValue = ReturnValue & Mid(Data, StartLocation + Len(OldTagValue))
+        Result = ReturnValue
+    End If
+    SetSubStringValue = Result
+End Function
+
+
+Public Function GetFieldCount(ByRef InString As String, ByRef FieldDelimiter As String) As Integer
+Dim idxStart As Integer
+Dim Results As Integer
+
+    Results = 0
+    idxStart = 0
+    Do
+        idxStart = InStr(idxStart + 1, InString, FieldDelimiter, CompareMethod.Binary)
+        Results = Results + 1
+    Loop While ((idxStart > 0) And (Results < 50))
+    GetFieldCount = Results
+End Function
+
+End Module
