@@ -1,0 +1,21 @@
+Public Class ScrollGridTests
+
+    <Fact>
+    Public Sub TheScaleGrowsForALargeValueAndShrinksOnceItHasScrolledAway()
+        Dim Grid As New ScrollGrid With {.MaxPoints = 4, .MaxValue = 100}
+
+        Grid.AddValue(200)
+        Assert.Equal("250", Grid.GraphMaxValue.Text)
+
+        ' The large value stays on the graph for MaxPoints more values, and the scale with it.
+        For Value As Integer = 1 To 5
+            Grid.AddValue(10)
+            Assert.Equal("250", Grid.GraphMaxValue.Text)
+        Next
+
+        ' Once it is gone the scale shrinks, but never below MaxValue.
+        Grid.AddValue(10)
+        Assert.Equal("100", Grid.GraphMaxValue.Text)
+    End Sub
+
+End Class

@@ -1,0 +1,35 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Answers a modal window for a test: once a form that Match accepts is open, Action runs on it.
+''' </summary>
+Friend Module Ui
+
+    Sub Answer(ByVal Match As Func(Of Form, Boolean), ByVal Action As Action(Of Form))
+        Dim Poll As New Timer With {.Interval = 50}
+        AddHandler Poll.Tick, Sub()
+                                  For Each Open As Form In Application.OpenForms
+                                      If Match(Open) Then
+                                          Poll.Stop()
+                                          Action(Open)
+                                          Exit For
+                                      End If
+                                  Next
+                              End Sub
+        Poll.Start()
+    End Sub
+
+    Function IsMessageBox(ByVal Open As Form) As Boolean
+        Return Open.GetType.Name = "MessageBoxForm"
+    End Function
+
+    ''' <summary>
+    ''' A folder of its own for one test.
+    ''' </summary>
+    Function NewFolder() As String
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(Folder)
+        Return Folder
+    End Function
+
+End Module
