@@ -4,7 +4,7 @@ set -e
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
 gcc -shared -fPIC -o stubs/MEAINFY/MEAINFY.DLL stubs/MEAINFY/meainfy.c
-for project in 002_CylaTiaForms/*/*.vbproj; do
+for project in 002_CylaTiaForms/*/*.vbproj 003_CylaTiaDomainKeys/*/*.vbproj; do
   dotnet build -nologo -v quiet "$project"
 done
 runner=${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
@@ -12,7 +12,7 @@ passed=0; failed=0
 for tests in 0*/tests/bin/Debug/net48/*.Tests.dll; do
   # Each test run gets a registry of its own.
   registry=$(mktemp -d)
-  MONO_REGISTRY_PATH=$registry xvfb-run -a mono "$runner" "$tests" -noshadow | tee test.log || true
+  MONO_REGISTRY_PATH=$registry timeout 900 xvfb-run -a mono "$runner" "$tests" -noshadow | tee test.log || true
   rm -rf "$registry"
   summary=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' test.log | tail -n 1)
   [ -n "$summary" ] || summary="Total: 0, Errors: 1, Failed: 0"

@@ -291,4 +291,24 @@ ErrorTrap:
 				FeatureEnabled = True
 		End Select
 	End Function
+	
+	'*****************************************************************************
+	' Feature level of the product's registration, compared with 1 by FeatureEnabled.
+	'*****************************************************************************
+	Public TalneVel As Integer
+	
+	'*****************************************************************************
+	' Reads a string value under HKEY_LOCAL_MACHINE; sDefault when it is absent.
+	'*****************************************************************************
+	Public Function GetRegistryString(ByVal sKeyName As String, ByVal szValueName As String, ByVal sDefault As String) As String
+		GetRegistryString = CStr(Microsoft.Win32.Registry.GetValue("HKEY_LOCAL_MACHINE\" & sKeyName, szValueName, sDefault))
+		If GetRegistryString Is Nothing Then GetRegistryString = sDefault
+	End Function
+	
+	'*****************************************************************************
+	' Reads a number under HKEY_LOCAL_MACHINE; 0 when it is absent.
+	'*****************************************************************************
+	Public Function GetRegistryLong(ByVal sKeyName As String, ByVal szValueName As String) As Integer
+		GetRegistryLong = CInt(Microsoft.Win32.Registry.GetValue("HKEY_LOCAL_MACHINE\" & sKeyName, szValueName, 0))
+	End Function
 End Module

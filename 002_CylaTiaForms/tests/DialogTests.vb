@@ -55,11 +55,11 @@ Public Class DialogTests
         Dim Shown As String = Nothing
         Ui.Answer(AddressOf IsMessageBox,
                   Sub(Open)
-                      Shown = Open.Text
+                      Shown = MessageText(Open)
                       Open.Close()
                   End Sub)
         Host.OKButton.PerformClick()
-        Assert.Equal("Invalid Data", Shown)
+        Assert.Equal("Not valid", Shown)
         Assert.False(Hosted.Applied)
         Assert.True(Host.Visible)
 

@@ -24,6 +24,13 @@ Friend Module Ui
     End Function
 
     ''' <summary>
+    ''' The text that a message box shows.
+    ''' </summary>
+    Function MessageText(ByVal Open As Form) As String
+        Return CStr(Open.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Open))
+    End Function
+
+    ''' <summary>
     ''' A folder of its own for one test.
     ''' </summary>
     Function NewFolder() As String

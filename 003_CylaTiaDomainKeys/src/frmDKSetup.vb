@@ -17,6 +17,16 @@ Public Class frmDKSetup
         AddHandler Load, AddressOf frmDKSetup_Load
     End Sub
 
+    Private Sub frmDKSetup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' frmDomainSelect sets g_currentDomain on OK; without a domain there is nothing to set up.
+        If frmDomainSelect.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+            Close()
+            Exit Sub
+        End If
+
+        LoadSettings(g_postoffice, g_currentDomain)
+    End Sub
+
     Function GetConfigFileName(ByVal domain As String)
         ' For domain "example.com" this gives "DKIM-example.com.SYS". Each domain has its own
         ' file, holding one Options row plus one row per selector.
@@ -423,8 +433,11 @@ Public Class frmDKSetup
         szError = ValueTable_SetStringProperty("DNS-TXT", pszValue, hTable)
         If chkActiveSelector.Checked Then SetActiveSelector(lstSelectors.SelectedItem)
 
-        'Update the options info
-        ValueTable_SetRowByPropValue("TYPE", "Options", hTable)
+        'Update the options info (a new domain's file has no Options row yet: add it, as SaveSettings does)
+        If ValueTable_SetRowByPropValue("TYPE", "Options", hTable) <> 1 Then
+            szError = ValueTable_AddRow(hTable)
+            szError = ValueTable_SetStringProperty("TYPE", "Options", hTable)
+        End If
 
         'Update the active selector info (in case the user changed the selector without clicking update)
         pszValue = GetKeyFileName(g_activeSelector)
