@@ -4,7 +4,7 @@ set -e
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
 gcc -shared -fPIC -o stubs/MEAINFY/MEAINFY.DLL stubs/MEAINFY/meainfy.c
-for project in 002_CylaTiaForms/*/*.vbproj 003_CylaTiaDomainKeys/*/*.vbproj; do
+for project in 0*/*/*.vbproj; do
   dotnet build -nologo -v quiet "$project"
 done
 runner=${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe

@@ -271,4 +271,60 @@ Partial Friend Class frmMain
     Private Sub MainMenu1_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles MainMenu1.ItemClicked
 
     End Sub
+
+    ''' <summary>
+    ''' Lists the base's tokens as "name : value", each once.
+    ''' </summary>
+    Private Sub ListTokens()
+        Dim sItem As String
+
+        lbxTokens.Items.Clear()
+        lvwTokenDetails.Items.Clear()
+        txtTranslation.Text = ""
+        If oFSO.FileExists(GetTokenFilePath()) Then
+            For Each Token As KeyValuePair(Of String, String) In ReadTokenMap(GetTokenFilePath())
+                sItem = Token.Key & " : " & Token.Value
+                If Not ItemExists(sItem) Then lbxTokens.Items.Add(sItem)
+            Next
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Shows the selected token's name and English value, and its translation for the chosen
+    ''' language.
+    ''' </summary>
+    Private Sub lbxTokens_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        Dim sName As String
+
+        lvwTokenDetails.Items.Clear()
+        txtTranslation.Text = ""
+        If lbxTokens.SelectedIndex < 0 Then Exit Sub
+
+        sName = Trim(Split(lbxTokens.Text, ":")(0))
+        lvwTokenDetails.Items.Add(sName).SubItems.Add(Trim(Mid(lbxTokens.Text, InStr(lbxTokens.Text, ":") + 1)))
+        For Each Token As KeyValuePair(Of String, String) In ReadTokenMap(GetTranslatedFilePath())
+            If UCase(Token.Key) = UCase(sName) Then txtTranslation.Text = Token.Value
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Lists the languages of the chosen base of sApplication and chooses the first, which lists
+    ''' the tokens; without languages the tokens are listed here.
+    ''' </summary>
+    Public Sub ListLanguages(ByVal sApplication As String)
+        lstLanguages.Items.Clear()
+        For Each Language As KeyValuePair(Of String, String) In ReadLanguages(sApplication, lstBases.Text)
+            lstLanguages.Items.Add(Language.Key)
+        Next
+
+        If lstLanguages.Items.Count > 0 Then
+            lstLanguages.SelectedIndex = 0
+        Else
+            ListTokens()
+        End If
+    End Sub
+
+    Private Sub mnuFileExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFileExit.Click
+        Me.Close()
+    End Sub
 End Class

@@ -34,7 +34,7 @@ Friend Class frmSend
                         .Subject = Me.txtSubject.Text
                         .Body = Me.txtBody.Text
                     End With
-                    Dim oMailClient As New SmtpClient("mail.cylatia.com")
+                    Dim oMailClient As New SmtpClient(GetRegistryString("SOFTWARE\CylaTia\CylaTia", "Submission SMTP Server", "mail.cylatia.com"))
                     oMailClient.Send(oMessage)
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Arrow
                     oFSO = Nothing
@@ -96,6 +96,9 @@ Friend Class frmSend
 		' For example, "App" and "Base" give "App-Base-tokens*.map", which matches
 		' "App-Base-tokens-fr.map".
 		Dim sPattern As String = sApp & "-" & sBase & "-tokens*.map"
+		
+		' The dialog is used again, so the list starts empty rather than after an earlier one.
+		Me.txtAttachments.Text = ""
 		
 		' Scans only the folder that holds the map file, not its subfolders.
 		For Each oFile As Scripting.File In oFSO.GetFile(sMapFilePath).ParentFolder.Files

@@ -281,4 +281,200 @@ Partial Module modLanguageTranslation
 
     End Function
 
+    ' Token maps hold one token a line, as frmAddToken writes it: three tabs, "[ME_TXT-<name>]", a
+    ' tab and the value. The base's map is <application directory>\<application>-<base>-tokens.map,
+    ' a language's map the same with "-<language ID>" before ".map".
+
+    ''' <summary>
+    ''' The lines of a map file; none when it is missing.
+    ''' </summary>
+    Private Function ReadMapLines(ByVal sMapFile As String) As List(Of String)
+        ReadMapLines = New List(Of String)
+        If System.IO.File.Exists(sMapFile) Then ReadMapLines.AddRange(System.IO.File.ReadAllLines(sMapFile))
+    End Function
+
+    Private Sub WriteMapLines(ByVal sMapFile As String, ByVal Lines As List(Of String))
+        System.IO.File.WriteAllText(sMapFile, String.Join("", Lines.Select(Function(sLine) sLine & vbCrLf)))
+    End Sub
+
+    Private Function TokenLine(ByVal sName As String, ByVal sValue As String) As String
+        TokenLine = vbTab & vbTab & vbTab & "[ME_TXT-" & sName & "]" & vbTab & sValue
+    End Function
+
+    Private Function IsTokenLine(ByVal sLine As String, ByVal sName As String) As Boolean
+        IsTokenLine = InStr(1, sLine, "[ME_TXT-" & sName & "]", CompareMethod.Text) > 0
+    End Function
+
+    ''' <summary>
+    ''' The tokens of a map file in file order: name and value.
+    ''' </summary>
+    Public Function ReadTokenMap(ByVal sMapFile As String) As List(Of KeyValuePair(Of String, String))
+        ReadTokenMap = New List(Of KeyValuePair(Of String, String))
+        For Each sLine As String In ReadMapLines(sMapFile)
+            If InStr(sLine, "[ME_TXT-") > 0 Then
+                ReadTokenMap.Add(New KeyValuePair(Of String, String)(GetSubString(sLine, "[ME_TXT-", "]"), Mid(sLine, InStr(InStr(sLine, "[ME_TXT-"), sLine, "]") + 2)))
+            End If
+        Next
+    End Function
+
+    ''' <summary>
+    ''' Sets a token's translation in the language's map of the main window's application and
+    ''' base. sTokenItem is an item of the token list, "name : value".
+    ''' </summary>
+    Public Sub UpdateLanguageToken(ByVal sLanguage As String, ByVal sTokenItem As String, ByVal sValue As String)
+        Dim sName As String = Trim(Split(sTokenItem, ":")(0))
+        Dim sBase As String = frmMain.lstBases.Text
+        Dim sMapFile As String = GetApplicationDirectory() & "\" & gApplication & "-" & sBase & "-tokens-" & EnumerateLanguageID(gApplication, sLanguage, sBase) & ".map"
+        Dim Lines As List(Of String) = ReadMapLines(sMapFile)
+        Dim Idx As Integer = Lines.FindIndex(Function(sLine) IsTokenLine(sLine, sName))
+
+        If Idx >= 0 Then
+            Lines(Idx) = TokenLine(sName, sValue)
+        Else
+            Lines.Add(TokenLine(sName, sValue))
+        End If
+        WriteMapLines(sMapFile, Lines)
+    End Sub
+
+    Public Sub RemoveTokenFromMapFile(ByVal sMapFile As String, ByVal sName As String)
+        Dim Lines As List(Of String) = ReadMapLines(sMapFile)
+        Lines.RemoveAll(Function(sLine) IsTokenLine(sLine, sName))
+        WriteMapLines(sMapFile, Lines)
+    End Sub
+
+    Public Sub RemoveTokenFromTranslatedFile(ByVal sMapFile As String, ByVal sName As String)
+        RemoveTokenFromMapFile(sMapFile, sName)
+    End Sub
+
+    ''' <summary>
+    ''' The languages of a base, name and ID, from its language file (GetLanguageFilePath): a
+    ''' language a line, its name, a tab and its ID. gApplication, which that path is read from,
+    ''' becomes sApplication.
+    ''' </summary>
+    Public Function ReadLanguages(ByVal sApplication As String, ByVal sBase As String) As List(Of KeyValuePair(Of String, String))
+        ReadLanguages = New List(Of KeyValuePair(Of String, String))
+        gApplication = sApplication
+        For Each sLine As String In ReadMapLines(GetLanguageFilePath(sBase))
+            If InStr(sLine, vbTab) > 0 Then
+                ReadLanguages.Add(New KeyValuePair(Of String, String)(GetListItem(sLine, vbTab, 1), GetListItem(sLine, vbTab, 2)))
+            End If
+        Next
+    End Function
+
+    ''' <summary>
+    ''' The ID of a base's language, found by its name in any case; "" when it has none.
+    ''' </summary>
+    Public Function EnumerateLanguageID(ByVal sApplication As String, ByVal sLangName As String, ByVal sBase As String) As String
+        EnumerateLanguageID = ""
+        For Each Language As KeyValuePair(Of String, String) In ReadLanguages(sApplication, sBase)
+            If UCase(Language.Key) = UCase(sLangName) Then Return Language.Value
+        Next
+    End Function
+
+    ''' <summary>
+    ''' Adds a language, its name and ID, to a base's language file; "" is the base chosen in the
+    ''' main window. With bRefresh the main window lists the languages again and chooses this one.
+    ''' </summary>
+    Public Sub AddLanguage(ByVal sBase As String, ByVal sLangName As String, ByVal sLangCode As String, ByVal bRefresh As Boolean)
+        If sBase = "" Then sBase = frmMain.lstBases.Text
+        System.IO.File.AppendAllText(GetLanguageFilePath(sBase), sLangName & vbTab & sLangCode & vbCrLf)
+        If bRefresh Then
+            frmMain.ListLanguages(gApplication)
+            frmMain.lstLanguages.SelectedItem = sLangName
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Makes the language's pages folder, GetLanguageRootPath\<language ID>, from the source pages
+    ''' beside it (SystemLanguageRoot), copied over the pages there when iOverwrite is 1. False
+    ''' when the language has no ID or there are no source pages.
+    ''' </summary>
+    Public Function CreateLanguageRoot(ByVal ApplicationName As String, ByVal BaseName As String, ByVal LangName As String, ByVal iOverwrite As Integer) As Boolean
+        Dim sLangID As String = EnumerateLanguageID(ApplicationName, LangName, BaseName)
+        Dim sRoot As String = GetLanguageRootPath(ApplicationName, BaseName)
+
+        If sLangID = "" Or Not System.IO.Directory.Exists(sRoot & "\" & SystemLanguageRoot()) Then Return False
+        My.Computer.FileSystem.CopyDirectory(sRoot & "\" & SystemLanguageRoot(), sRoot & "\" & sLangID, iOverwrite = 1)
+        CreateLanguageRoot = True
+    End Function
+
+    ''' <summary>
+    ''' Loads the tokens as pages carry them, "[ME_TXT-name]", into 1-based arrays (index 0 is
+    ''' unused) with their values: the language's translation, else the base's English value.
+    ''' </summary>
+    Public Sub LoadLanguageTokensIntoArrays(ByVal ApplicationName As String, ByVal BaseName As String, ByVal LangName As String, ByRef ArrNames() As String, ByRef arrValues() As String)
+        Dim Values As New Dictionary(Of String, String)
+        Dim sMapFile As String = GetApplicationDirectory() & "\" & ApplicationName & "-" & BaseName & "-tokens"
+        Dim Idx As Integer
+
+        For Each Token As KeyValuePair(Of String, String) In ReadTokenMap(sMapFile & ".map").Concat(ReadTokenMap(sMapFile & "-" & EnumerateLanguageID(ApplicationName, LangName, BaseName) & ".map"))
+            Values("[ME_TXT-" & Token.Key & "]") = Token.Value
+        Next
+
+        ReDim ArrNames(Values.Count)
+        ReDim arrValues(Values.Count)
+        For Each Token As KeyValuePair(Of String, String) In Values
+            Idx = Idx + 1
+            ArrNames(Idx) = Token.Key
+            arrValues(Idx) = Token.Value
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Replaces each token of ArrNames by its value in the pages of dirLang and, with bChildren,
+    ''' of its subfolders. ReplacementStats(i) counts the replacements of ArrNames(i).
+    ''' </summary>
+    Public Sub ReplaceTokenArrayInChildren(ByVal ApplicationName As String, ByVal BaseName As String, ByVal LangName As String, ByVal dirLang As String, ByVal ArrNames() As String, ByVal arrValues() As String, ByVal bChildren As Boolean)
+        ReplacementStats = New Integer(UBound(ArrNames)) {}
+        ReplaceTokensInFolder(dirLang, ArrNames, arrValues, bChildren)
+    End Sub
+
+    Private Sub ReplaceTokensInFolder(ByVal sFolder As String, ByVal ArrNames() As String, ByVal arrValues() As String, ByVal bChildren As Boolean)
+        Dim sContent As String
+        Dim Idx As Integer
+
+        For Each sPage As String In System.IO.Directory.GetFiles(sFolder)
+            sContent = System.IO.File.ReadAllText(sPage)
+            For Idx = 1 To UBound(ArrNames)
+                ReplacementStats(Idx) = ReplacementStats(Idx) + UBound(Split(sContent, ArrNames(Idx)))
+                sContent = sContent.Replace(ArrNames(Idx), arrValues(Idx))
+            Next
+            System.IO.File.WriteAllText(sPage, sContent)
+        Next
+        If bChildren Then
+            For Each sChild As String In System.IO.Directory.GetDirectories(sFolder)
+                ReplaceTokensInFolder(sChild, ArrNames, arrValues, bChildren)
+            Next
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Records a language in the web application's language list, <application
+    ''' directory>\<application>-languages.txt: a language a line, its name, a tab and its ID, once.
+    ''' </summary>
+    Public Sub AddToWebAppLanguageList(ByVal ApplicationName As String, ByVal LangName As String, ByVal LangID As String)
+        Dim sListFile As String = GetApplicationDirectory() & "\" & ApplicationName & "-languages.txt"
+        Dim Lines As List(Of String) = ReadMapLines(sListFile)
+
+        If Not Lines.Contains(LangName & vbTab & LangID) Then
+            Lines.Add(LangName & vbTab & LangID)
+            WriteMapLines(sListFile, Lines)
+        End If
+    End Sub
+
+    Public Function GetDebugMode() As Boolean
+        GetDebugMode = GetRegistryLong("SOFTWARE\CylaTia\CylaTia", "Debug Mode") <> 0
+    End Function
+
+    Public Sub LogActivity(ByVal iLevel As Integer, ByVal sMessage As String)
+        LogToFile(sMessage)
+    End Sub
+
+    ''' <summary>
+    ''' The version of the pages' authoring, which picks their source folder (SystemLanguageRoot).
+    ''' </summary>
+    Public Function GetAuthoringVersion() As Integer
+        GetAuthoringVersion = GetRegistryLong("SOFTWARE\CylaTia\CylaTia", "Authoring Version")
+    End Function
+
 End Module

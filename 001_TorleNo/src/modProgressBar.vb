@@ -22,4 +22,12 @@ Module modProgressBar
             frmWait.Close()
         End If
     End Sub
+
+    ''' <summary>
+    ''' Keeps the form whose window handle is hWnd above other windows, or lets it go back.
+    ''' </summary>
+    Public Sub SetTopMostWindow(ByVal hWnd As Integer, ByVal bTopMost As Boolean)
+        Dim oForm As Form = TryCast(Control.FromHandle(New IntPtr(hWnd)), Form)
+        If oForm IsNot Nothing Then oForm.TopMost = bTopMost
+    End Sub
 End Module

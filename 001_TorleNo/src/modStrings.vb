@@ -113,4 +113,49 @@ Dim Results As Integer
     GetFieldCount = Results
 End Function
 
+''' <summary>
+''' The 1-based item of a delimited string: "a;b;c" with ";" and 2 gives "b". An item past the
+''' end gives "".
+''' </summary>
+Public Function GetListItem(ByVal InString As String, ByVal Delimiter As String, ByVal Index As Integer) As String
+Dim Items() As String
+
+    Items = Split(InString, Delimiter)
+    If Index >= 1 And Index <= UBound(Items) + 1 Then
+        GetListItem = Items(Index - 1)
+    Else
+        GetListItem = ""
+    End If
+End Function
+
+''' <summary>
+''' As GetListItem, but runs of delimiters count as one, so "a  b" with " " and 2 gives "b".
+''' </summary>
+Public Function GetListItemEx(ByVal InString As String, ByVal Delimiter As String, ByVal Index As Integer) As String
+Dim Items As New List(Of String)
+
+    For Each Item As String In Split(InString, Delimiter)
+        If Len(Item) > 0 Then Items.Add(Item)
+    Next
+    GetListItemEx = GetListItem(Join(Items.ToArray(), Delimiter), Delimiter, Index)
+End Function
+
+''' <summary>
+''' The text between the first StartTag (any case) and the EndTag after it, or to the end when
+''' there is no EndTag; "" without a StartTag.
+''' </summary>
+Public Function GetSubString(ByVal Data As String, ByVal StartTag As String, ByVal EndTag As String) As String
+Dim StartLocation As Integer
+Dim EndLocation As Integer
+
+    GetSubString = ""
+    StartLocation = InStr(1, Data, StartTag, CompareMethod.Text)
+    If StartLocation > 0 Then
+        StartLocation = StartLocation + Len(StartTag)
+        EndLocation = InStr(StartLocation, Data, EndTag, CompareMethod.Text)
+        If EndLocation = 0 Then EndLocation = Len(Data) + 1
+        GetSubString = Mid(Data, StartLocation, EndLocation - StartLocation)
+    End If
+End Function
+
 End Module
