@@ -52,14 +52,9 @@ Public Class DialogTests
         Dim Host As New UserControlHostForm(Hosted, "Settings")
         Host.Show()
 
-        Dim Shown As String = Nothing
-        Ui.Answer(AddressOf IsMessageBox,
-                  Sub(Open)
-                      Shown = MessageText(Open)
-                      Open.Close()
-                  End Sub)
+        Dim Shown As Func(Of String) = AnswerMessage(DialogResult.OK)
         Host.OKButton.PerformClick()
-        Assert.Equal("Not valid", Shown)
+        Assert.Equal("Not valid", Shown())
         Assert.False(Hosted.Applied)
         Assert.True(Host.Visible)
 

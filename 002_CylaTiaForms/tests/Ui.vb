@@ -31,6 +31,20 @@ Friend Module Ui
     End Function
 
     ''' <summary>
+    ''' Answers the next message box (whose text starts with Starting) with Result; the function
+    ''' returned gives what it said.
+    ''' </summary>
+    Function AnswerMessage(ByVal Result As DialogResult, Optional ByVal Starting As String = "") As Func(Of String)
+        Dim Said As String = Nothing
+        Answer(Function(Open) IsMessageBox(Open) AndAlso MessageText(Open).StartsWith(Starting),
+               Sub(Open)
+                   Said = MessageText(Open)
+                   Open.DialogResult = Result
+               End Sub)
+        Return Function() Said
+    End Function
+
+    ''' <summary>
     ''' A folder of its own for one test.
     ''' </summary>
     Function NewFolder() As String

@@ -41,18 +41,6 @@ Public Class DomainKeysTests
         Return Items.Cast(Of Object).Select(Function(Item) CStr(Item)).ToArray
     End Function
 
-    ''' <summary>
-    ''' Answers the next message box with Result and returns what it said.
-    ''' </summary>
-    Private Shared Function AnswerMessage(ByVal Result As DialogResult) As Func(Of String)
-        Dim Said As String = Nothing
-        Ui.Answer(AddressOf IsMessageBox, Sub(Open)
-                                              Said = MessageText(Open)
-                                              Open.DialogResult = Result
-                                          End Sub)
-        Return Function() Said
-    End Function
-
     Private Function KeyFile(ByVal Selector As String) As String
         Return Path.Combine(Configuration, "DKIM", Selector & "-example.org.key")
     End Function

@@ -44,8 +44,10 @@ Namespace Scripting
             Return System.IO.File.Exists(LocalPath(FileSpec))
         End Function
 
+        ''' <summary>
+        ''' The file at a path, which is not checked here.
+        ''' </summary>
         Public Function GetFile(ByVal FilePath As String) As File
-            If Not FileExists(FilePath) Then Throw New FileNotFoundException("File not found", FilePath)
             Return New File(LocalPath(FilePath))
         End Function
 
