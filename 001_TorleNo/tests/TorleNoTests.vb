@@ -46,10 +46,6 @@ Public Class TorleNoTests
         Return File.ReadAllText(Path.Combine(Application, Name))
     End Function
 
-    Private Shared Function Texts(ByVal Items As IEnumerable) As String()
-        Return Items.Cast(Of Object).Select(Function(Item) CStr(Item)).ToArray
-    End Function
-
     ''' <summary>
     ''' Opens the main window as Main does, with the WebMail application chosen.
     ''' </summary>

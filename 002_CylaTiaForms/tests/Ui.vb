@@ -45,6 +45,13 @@ Friend Module Ui
     End Function
 
     ''' <summary>
+    ''' The texts of a list's items.
+    ''' </summary>
+    Function Texts(ByVal Items As IEnumerable) As String()
+        Return Items.Cast(Of Object).Select(Function(Item) CStr(Item)).ToArray
+    End Function
+
+    ''' <summary>
     ''' A folder of its own for one test.
     ''' </summary>
     Function NewFolder() As String

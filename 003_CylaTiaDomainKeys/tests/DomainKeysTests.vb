@@ -37,10 +37,6 @@ Public Class DomainKeysTests
                      End Sub)
     End Function
 
-    Private Shared Function Texts(ByVal Items As IEnumerable) As String()
-        Return Items.Cast(Of Object).Select(Function(Item) CStr(Item)).ToArray
-    End Function
-
     Private Function KeyFile(ByVal Selector As String) As String
         Return Path.Combine(Configuration, "DKIM", Selector & "-example.org.key")
     End Function
