@@ -281,12 +281,10 @@ Partial Friend Class frmMain
         lbxTokens.Items.Clear()
         lvwTokenDetails.Items.Clear()
         txtTranslation.Text = ""
-        If oFSO.FileExists(GetTokenFilePath()) Then
-            For Each Token As KeyValuePair(Of String, String) In ReadTokenMap(GetTokenFilePath())
-                sItem = Token.Key & " : " & Token.Value
-                If Not ItemExists(sItem) Then lbxTokens.Items.Add(sItem)
-            Next
-        End If
+        For Each Token As KeyValuePair(Of String, String) In ReadTokenMap(GetTokenFilePath())
+            sItem = Token.Key & " : " & Token.Value
+            If Not ItemExists(sItem) Then lbxTokens.Items.Add(sItem)
+        Next
     End Sub
 
     ''' <summary>

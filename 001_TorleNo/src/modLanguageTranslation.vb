@@ -392,9 +392,10 @@ Partial Module modLanguageTranslation
     Public Function CreateLanguageRoot(ByVal ApplicationName As String, ByVal BaseName As String, ByVal LangName As String, ByVal iOverwrite As Integer) As Boolean
         Dim sLangID As String = EnumerateLanguageID(ApplicationName, LangName, BaseName)
         Dim sRoot As String = GetLanguageRootPath(ApplicationName, BaseName)
+        Dim sSource As String = sRoot & "\" & SystemLanguageRoot()
 
-        If sLangID = "" Or Not System.IO.Directory.Exists(sRoot & "\" & SystemLanguageRoot()) Then Return False
-        My.Computer.FileSystem.CopyDirectory(sRoot & "\" & SystemLanguageRoot(), sRoot & "\" & sLangID, iOverwrite = 1)
+        If sLangID = "" Or Not System.IO.Directory.Exists(sSource) Then Return False
+        My.Computer.FileSystem.CopyDirectory(sSource, sRoot & "\" & sLangID, iOverwrite = 1)
         CreateLanguageRoot = True
     End Function
 
