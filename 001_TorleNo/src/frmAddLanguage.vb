@@ -44,6 +44,7 @@ Partial Friend Class frmAddLanguage
         msAbbrev = ""
 
         Me.ShowDialog()
+        Me.Dispose()
 
         ' Only the name decides success; an empty abbreviation is still returned, and on False the
         ' caller's arguments stay unchanged.

@@ -115,6 +115,8 @@ Partial Friend Class frmAddToken
         gTokenFilePath = sTokenFile
 
         Me.ShowDialog()
+        ' A closed dialog is disposed, so its next use starts from a new default instance.
+        Me.Dispose()
 
     End Sub
 
@@ -139,6 +141,7 @@ Partial Friend Class frmAddToken
         txtTokenValue.Text = Trim(sTokenParts(1))
 
         Me.ShowDialog()
+        Me.Dispose()
 
     End Sub
 

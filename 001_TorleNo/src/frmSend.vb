@@ -80,6 +80,10 @@ Friend Class frmSend
 		
 		' Blocks until the dialog closes, after the message and its attachments are prepared.
 		Me.ShowDialog()
+		' Releases the attached files, so the maps can be written again, and the closed dialog, so
+		' its next use starts from a new default instance.
+		oMessage.Attachments.Dispose()
+		Me.Dispose()
 		
 	End Sub
 	
@@ -97,9 +101,6 @@ Friend Class frmSend
 		' "App-Base-tokens-fr.map".
 		Dim sPattern As String = sApp & "-" & sBase & "-tokens*.map"
 		
-		' The dialog is used again, so the list starts empty rather than after an earlier one.
-		Me.txtAttachments.Text = ""
-		
 		' Scans only the folder that holds the map file, not its subfolders.
 		For Each oFile As Scripting.File In oFSO.GetFile(sMapFilePath).ParentFolder.Files
 			If oFile.Name Like sPattern Then
@@ -116,6 +117,8 @@ Friend Class frmSend
 			' "a.map, b.map".
 			Me.txtAttachments.Text = Strings.Left(Me.txtAttachments.Text, Len(Me.txtAttachments.Text) - 2)
 			Me.ShowDialog()
+			oMessage.Attachments.Dispose()
+			Me.Dispose()
 		Else
 			MsgBox("No translated files for the " & sBase & " base were available to send.", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Send Error")
 		End If

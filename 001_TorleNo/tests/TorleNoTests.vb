@@ -151,6 +151,20 @@ Public Class TorleNoTests
         Assert.Equal(StaysTranslated, Read("WebMail-default.net-tokens-fr.map").Contains("[ME_TXT-Inbox]"))
         Assert.Contains("[ME_TXT-Hello]", Read("WebMail-default.net-tokens-fr.map"))
         Assert.Equal(StaysInMap, Texts(Form.lbxTokens.Items).Contains("Inbox : Inbox"))
+
+        ' Add Token afterwards starts with empty boxes that take what is typed.
+        Dim Opened As String = Nothing
+        Ui.Answer(Function(Open) TypeOf Open Is frmAddToken,
+                  Sub(Open)
+                      Dim Dialog As frmAddToken = DirectCast(Open, frmAddToken)
+                      Opened = Dialog.txtTokenName.Text & Dialog.txtTokenValue.Text & Dialog.txtTokenName.ReadOnly & Dialog.txtTokenValue.ReadOnly
+                      Dialog.txtTokenName.Text = "Reply"
+                      Dialog.txtTokenValue.Text = "Reply"
+                      Dialog.cmdAction.PerformClick()
+                  End Sub)
+        Form.cmdAddToken.PerformClick()
+        Assert.Equal("FalseFalse", Opened)
+        Assert.EndsWith(Token("Title", "Web Mail") & Token("Reply", "Reply"), Read("WebMail-default.net-tokens.map"))
     End Sub
 
     <Fact>
@@ -296,6 +310,12 @@ Public Class TorleNoTests
         Assert.Contains("Subject: [Language Token File Submission]: WebMail - default.net (French)", Mail.Message)
         Assert.Contains("filename=WebMail-default.net-tokens.map", Mail.Message)
         Assert.Contains("filename=WebMail-default.net-tokens-fr.map", Mail.Message)
+
+        ' The maps are free to be written again.
+        Form.lbxTokens.SelectedItem = "Hello : Hello"
+        Form.txtTranslation.Text = "Salut"
+        Form.cmdUpdate.PerformClick()
+        Assert.StartsWith(Token("Hello", "Salut"), Read("WebMail-default.net-tokens-fr.map"))
     End Sub
 
     <Fact>
