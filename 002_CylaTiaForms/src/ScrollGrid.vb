@@ -133,7 +133,7 @@ Public Class ScrollGrid
                 Dim i As Integer
                 Dim TempMax As Integer = 0
                 Dim Shrink As Boolean = True
-                For i = 1 To _MaxPoints
+                For i = 0 To _MaxPoints
                     ' This scan runs before the new point is stored below, so it still counts the
                     ' oldest value about to be overwritten.
                     If PointBuffer(i) > 0.75 * _MaxValue Then

@@ -83,6 +83,7 @@ Partial Class Title
         'AutoUpdateCheckbox
         '
         Me.AutoUpdateCheckbox.AutoSize = True
+        Me.AutoUpdateCheckbox.Checked = True
         Me.AutoUpdateCheckbox.Margin = New System.Windows.Forms.Padding(3, 6, 3, 0)
         Me.AutoUpdateCheckbox.Name = "AutoUpdateCheckbox"
         Me.AutoUpdateCheckbox.Text = "Auto update"

@@ -88,6 +88,9 @@ Public Class MonitorTests
         Dim Window As New Form
         Window.Controls.Add(Monitor)
         Window.Show()
+        ' Shown, it re-reads by itself with its box ticked, and its lists show with a "-".
+        Assert.True(Monitor.Updating And Monitor.MonitorTitle.AutoUpdateCheckbox.Checked)
+        Assert.Equal("-", Monitor.MonitorTitle.ExpansionButton.Text)
 
         Monitor.Contract()
         Assert.Equal(31, Monitor.Height)
@@ -97,6 +100,7 @@ Public Class MonitorTests
         Monitor.Collapsible = True
         Monitor.MonitorTitle.ExpansionButton.PerformClick()
         Assert.Equal(31, Monitor.Height)
+        Assert.Equal("+", Monitor.MonitorTitle.ExpansionButton.Text)
         Assert.Equal(1, Resized)
 
         Monitor.EnableAutomaticUpdating()

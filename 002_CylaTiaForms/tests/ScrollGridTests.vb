@@ -16,6 +16,13 @@ Public Class ScrollGridTests
         ' Once it is gone the scale shrinks, but never below MaxValue.
         Grid.AddValue(10)
         Assert.Equal("100", Grid.GraphMaxValue.Text)
+
+        ' A large value in the buffer's first slot keeps the scale too.
+        Grid = New ScrollGrid With {.MaxPoints = 4, .MaxValue = 10}
+        For Each Value As Integer In {5, 100, 5}
+            Grid.AddValue(Value)
+        Next
+        Assert.Equal("125", Grid.GraphMaxValue.Text)
     End Sub
 
 End Class

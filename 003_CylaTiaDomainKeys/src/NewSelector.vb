@@ -5,7 +5,7 @@ Public Class NewSelector
         Dim lValueTable As Long
 
         ' Matches any listed character, or whitespace at either end.
-        Dim rxBadCharacters As New System.Text.RegularExpressions.Regex("[""<>|?:\/*;]|(\s$)|(^\s)")
+        Dim rxBadCharacters As New System.Text.RegularExpressions.Regex("[""<>|?:\\/*;]|(\s$)|(^\s)")
 
         If txtSelectorName.Text.Length = 0 Then
             MsgBox("Please enter a name for the selector")

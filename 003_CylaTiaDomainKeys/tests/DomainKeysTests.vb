@@ -167,6 +167,7 @@ Public Class DomainKeysTests
 
         For Each Attempt As String() In {New String() {"", "1024", "Please enter a name for the selector"},
                                          New String() {"a;b", "1024", "The selector name must be a valid filename without semi-colons or leading/trailing spaces."},
+                                         New String() {"x\y", "1024", "The selector name must be a valid filename without semi-colons or leading/trailing spaces."},
                                          New String() {" s1", "1024", "The selector name must be a valid filename without semi-colons or leading/trailing spaces."},
                                          New String() {"s1", Nothing, "Please choose a key size"},
                                          New String() {"taken", "1024", "That selector already exists: please choose a different name."}}

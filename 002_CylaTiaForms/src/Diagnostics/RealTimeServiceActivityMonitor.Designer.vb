@@ -81,7 +81,7 @@ Partial Class RealTimeServiceActivityMonitor
         '
         Me.MonitorTitle.BackgroundImage = CType(resources.GetObject("MonitorTitle.BackgroundImage"), System.Drawing.Image)
         Me.MonitorTitle.Dock = System.Windows.Forms.DockStyle.Top
-        Me.MonitorTitle.IsExpanded = False
+        Me.MonitorTitle.IsExpanded = True
         Me.MonitorTitle.Location = New System.Drawing.Point(0, 0)
         Me.MonitorTitle.Margin = New System.Windows.Forms.Padding(0)
         Me.MonitorTitle.MinimumSize = New System.Drawing.Size(200, 0)
