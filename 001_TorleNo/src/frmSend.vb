@@ -30,6 +30,7 @@ Friend Class frmSend
                     ' this dialog is shown.
                     With oMessage
                         .From = New MailAddress(Me.txtFrom.Text)
+                        .To.Clear()
                         .To.Add(Me.txtTo.Text)
                         .Subject = Me.txtSubject.Text
                         .Body = Me.txtBody.Text

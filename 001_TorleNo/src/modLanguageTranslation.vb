@@ -160,9 +160,10 @@ Partial Module modLanguageTranslation
 
     Public Function EscapeTokenToJS(ByVal sTokenVal As String) As String
         Dim tmp As String
-        ' Quotes are escaped so the value can sit inside either a single- or double-quoted
-        ' JavaScript literal: It's becomes It\'s.
-        tmp = Replace(sTokenVal, "'", "\'")
+        ' Backslashes are escaped first, then quotes, so the value can sit inside either a single-
+        ' or double-quoted JavaScript literal: It's becomes It\'s.
+        tmp = Replace(sTokenVal, "\", "\\")
+        tmp = Replace(tmp, "'", "\'")
         tmp = Replace(tmp, """", "\""")
         EscapeTokenToJS = tmp
     End Function

@@ -49,10 +49,10 @@ Module modMain
     ''' </summary>
     Public Structure TIME_ZONE_INFORMATION
         Dim Bias As Integer
-        <VBFixedArray(31)> Dim StandardName() As Short
+        <VBFixedArray(31), MarshalAs(UnmanagedType.ByValArray, SizeConst:=32)> Dim StandardName() As Short
         Dim StandardDate As SYSTEMTIME
         Dim StandardBias As Integer
-        <VBFixedArray(31)> Dim DaylightName() As Short
+        <VBFixedArray(31), MarshalAs(UnmanagedType.ByValArray, SizeConst:=32)> Dim DaylightName() As Short
         Dim DaylightDate As SYSTEMTIME
         Dim DaylightBias As Integer
 
@@ -68,7 +68,7 @@ Module modMain
         Dim Data1 As Integer
         Dim Data2 As Short
         Dim Data3 As Short
-        <VBFixedArray(7)> Dim Data4() As Byte
+        <VBFixedArray(7), MarshalAs(UnmanagedType.ByValArray, SizeConst:=8)> Dim Data4() As Byte
 
         Public Sub Initialize()
             ReDim Data4(7)
@@ -103,7 +103,8 @@ Module modMain
 
         For vIndex = 1 To vNumItems
             strAddress = GetListItem(AddressList, strDelimiter, vIndex)
-            If Not (InStr(1, strOutput, strDelimiter & strAddress & strDelimiter, CompareMethod.Text) >= 1 Or InStr(1, strOutput, strAddress & strDelimiter, CompareMethod.Text) >= 1 Or LCase(strOutput) = LCase(strAddress)) Then
+            ' The output is wrapped in delimiters, so the first and last addresses are matched whole too.
+            If Not InStr(1, strDelimiter & strOutput & strDelimiter, strDelimiter & strAddress & strDelimiter, CompareMethod.Text) >= 1 Then
                 If Len(strOutput) <= 0 Then
                     strOutput = strAddress
                 Else
@@ -131,6 +132,7 @@ Module modMain
         Dim intSize As Short
 
         myGUID = New GUID()
+        myGUID.Initialize()
 
         On Error GoTo getboundary_error
 
@@ -236,6 +238,7 @@ getboundary_error:
         Dim mytimezone As TIME_ZONE_INFORMATION
 
         mytimezone = New TIME_ZONE_INFORMATION()
+        mytimezone.Initialize()
 
         ' Windows returns 0 when the zone has no daylight rules, 1 in standard time and 2 in
         ' daylight time. Bias is the number of minutes added to local time to get UTC.

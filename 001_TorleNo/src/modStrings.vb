@@ -11,7 +11,7 @@ Private Structure GUID
     Dim Data1 As Integer
     Dim Data2 As Short
     Dim Data3 As Short
-    <VBFixedArray(7)> Dim Data4() As Byte
+    <VBFixedArray(7), MarshalAs(UnmanagedType.ByValArray, SizeConst:=8)> Dim Data4() As Byte
 
     Public Sub Initialize()
         ReDim Data4(7)
@@ -34,6 +34,7 @@ Dim LeadingZero As Short
 Dim ExpectedLen As Short
 
     On Error GoTo GUIDError
+    GuidValue.Initialize()
     Ret = CoCreateGuid(GuidValue)
     If Ret = S_OK Then
         strGUID = ""
@@ -55,7 +56,7 @@ Dim ExpectedLen As Short
 
         For idx = 0 To 7
             Temp = Hex(GuidValue.Data4(idx))
-            strN4 = strN4 & VB6.Format(Temp, "00")
+            strN4 = strN4 & Right("0" & Temp, 2)
         Next
 
         strGUID = strSingleField & strN4

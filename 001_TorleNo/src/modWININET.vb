@@ -10,8 +10,11 @@ Dim objReader As System.IO.StreamReader
     request = System.Net.WebRequest.Create(DocumentPath)
     MyData = request.GetResponse()
     sData = MyData.GetResponseStream()
-    objReader = New System.IO.StreamReader(sData, System.Text.Encoding.ASCII)
+    ' Token maps are UTF-8, as they are written.
+    objReader = New System.IO.StreamReader(sData, System.Text.Encoding.UTF8)
     PostInfo = objReader.ReadToEnd()
+    objReader.Close()
+    MyData.Close()
 End Function
 
 End Module

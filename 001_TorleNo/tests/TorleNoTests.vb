@@ -226,7 +226,7 @@ Public Class TorleNoTests
             Sub()
                 Using Client As Net.Sockets.TcpClient = Server.AcceptTcpClient(), Stream As Net.Sockets.NetworkStream = Client.GetStream()
                     Requested = New StreamReader(Stream).ReadLine()
-                    Dim Reply As Byte() = Text.Encoding.ASCII.GetBytes("HTTP/1.0 200 OK" & vbCrLf & vbCrLf & Token("Hello", "Allo"))
+                    Dim Reply As Byte() = Text.Encoding.UTF8.GetBytes("HTTP/1.0 200 OK" & vbCrLf & vbCrLf & Token("Hello", "Allô"))
                     Stream.Write(Reply, 0, Reply.Length)
                 End Using
             End Sub)
@@ -239,7 +239,7 @@ Public Class TorleNoTests
         AnswerMessage(DialogResult.Yes)
         Form.mnuFetchDefault.PerformClick()
         Assert.Equal("GET /Tools/WebMail/bases/default.net/Languages/WebMail-default.net-tokens-fr.map HTTP/1.1", Requested)
-        Assert.Equal(Token("Hello", "Allo"), Read("WebMail-default.net-tokens-fr.map"))
+        Assert.Equal(Token("Hello", "Allô"), Read("WebMail-default.net-tokens-fr.map"))
 
         ' Nothing answers there any more.
         Server.Stop()
@@ -322,7 +322,7 @@ Public Class TorleNoTests
     Public Sub SendChecksTheAddressesAsksAndReportsAFailure()
         Dim Form As frmMain = Start()
         SetSetting("Submission SMTP Server", "127.0.0.1")
-        Dim Said As New List(Of String), StaysOpen As Boolean
+        Dim Said As New List(Of String), StaysOpen As Boolean, Mail As MailCatcher = Nothing
         Ui.Answer(Function(Open) TypeOf Open Is frmSend,
                   Sub(Open)
                       Dim Dialog As frmSend = DirectCast(Open, frmSend)
@@ -340,7 +340,12 @@ Public Class TorleNoTests
                       Dialog.cmdSend.PerformClick()
                       Said.Add(Failure())
                       StaysOpen = Dialog.Visible
-                      Dialog.cmdCancel.PerformClick()
+                      ' Sent again, to another address, once a server takes it.
+                      Mail = New MailCatcher
+                      Dialog.txtTo.Text = "c@d.org"
+                      AnswerMessage(DialogResult.Yes, "Send the translated")
+                      AnswerMessage(DialogResult.OK, "Language token")
+                      Dialog.cmdSend.PerformClick()
                   End Sub)
 
         Form.mnuSubmitActive.PerformClick()
@@ -354,6 +359,8 @@ Public Class TorleNoTests
                       "Send the translated token file(s) to CylaTia?"}, Said.Take(7).ToArray)
         Assert.StartsWith("Could not send email: ", Said(7))
         Assert.True(StaysOpen)
+        Assert.Contains("To: c@d.org", Mail.Message)
+        Assert.DoesNotContain("a@b", Mail.Message)
     End Sub
 
     <Fact>
@@ -396,6 +403,8 @@ Public Class TorleNoTests
         Assert.Equal("", GetListItem("a;b;c", ";", 4))
         Assert.Equal("default.net", GetListItemEx("WebMail  default.net French", " ", 2))
         Assert.Equal("x@y.org;a@b.org", GetUniqueAddressList("X@y.org;a@b.org;x@Y.org"))
+        Assert.Equal("x@y.org,a@b.org", GetUniqueAddressList("x@y.org,a@b.org,a@b.org"))
+        Assert.Equal("ba@b.org;c@d.org;a@b.org", GetUniqueAddressList("ba@b.org;c@d.org;a@b.org"))
 
         Assert.Equal("mid", GetSubString("<A>mid</a>rest", "<a>", "</a>"))
         Assert.Equal("tail", GetSubString("<a>tail", "<a>", "</a>"))
