@@ -25,6 +25,7 @@ Public Class InputForm
         ' unchanged.
         Prompt = Form.ShowDialog = DialogResult.OK
         If Prompt Then Answer = Form.Answer
+        Form.Dispose()
     End Function
 
 

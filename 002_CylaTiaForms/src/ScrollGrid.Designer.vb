@@ -9,6 +9,8 @@ Partial Class ScrollGrid
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            ' The redraw timer is not among the components: it stops with the control.
+            If disposing Then RedrawTimer.Dispose()
         Finally
             MyBase.Dispose(disposing)
         End Try

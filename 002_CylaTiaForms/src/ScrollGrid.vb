@@ -187,113 +187,33 @@ Public Class ScrollGrid
     End Sub
 
     Private Sub DrawGraph()
-        GraphDisplay.CreateGraphics.Clear(Color.Black)
-        If _MaxPoints = 0 Or PointBuffer Is Nothing Then
-            Exit Sub
-        End If
-
-        ' Now draw the graph
-
-        Dim i As Integer
-        ' Draws segments from oldest to newest. The last one runs from the newest value back to
-        ' the oldest and starts at the right edge, so it lands outside the box.
-        For i = 0 To _MaxPoints
-
-            Dim PointIndex As Integer = _StartPoint + i
-
-
-            ' Wraps around the MaxPoints + 1 slots, e.g. MaxPoints 10, start 7, i 5 gives 12, then
-            ' 1.
-            If PointIndex > _MaxPoints Then
-                PointIndex = 0 + (PointIndex - MaxPoints - 1)
-            End If
-
-            ' VB "/" divides in floating point, so this is a fraction of the width, e.g. MaxPoints
-            ' 10, width 150, i 3 gives 45.
-            Dim PointX As Integer = (i / _MaxPoints) * GraphDisplay.ClientSize.Width
-            ' Height from the bottom: value 50 on a scale of 100 in a 112-pixel box is 56, drawn
-            ' at y = 112 - 56.
-            Dim Pointy As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
-
-            PointIndex += 1
-            If PointIndex > _MaxPoints Then
-                PointIndex = 0
-            End If
-
-            Dim PointXNext As Integer = ((i + 1) / _MaxPoints) * GraphDisplay.ClientSize.Width
-            Dim PointyNext As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
-
-            GraphDisplay.CreateGraphics.DrawLine(Pens.Yellow, PointX, GraphDisplay.ClientSize.Height - Pointy, PointXNext, GraphDisplay.ClientSize.Height - PointyNext)
-
-        Next
-
-    End Sub
-
-    Private Sub DrawGraph2()
-
-        Dim GraphPen As New Pen(Color.YellowGreen, 1)
-
-        Try
-
-            GraphDisplay.CreateGraphics.Clear(Color.Black)
-
+        Using Canvas As Graphics = GraphDisplay.CreateGraphics
+            Canvas.Clear(Color.Black)
             If _MaxPoints = 0 Or PointBuffer Is Nothing Then
                 Exit Sub
             End If
-            Dim c As Integer
-            ' Order matters: fills first, then the grid over them, then the line last so it stays
-            ' on top.
-            For c = 0 To _MaxPoints
 
-                Dim PointIndex As Integer = _StartPoint + c
-
-                If PointIndex > _MaxPoints Then
-                    PointIndex = 0 + (PointIndex - MaxPoints - 1)
-                End If
-                Dim PointX As Integer = (c / _MaxPoints) * GraphDisplay.ClientSize.Width
-                Dim Pointy As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
-
-                PointIndex += 1
-                If PointIndex > _MaxPoints Then
-                    PointIndex = 0
-                End If
-
-                Dim PointXNext As Integer = ((c + 1) / _MaxPoints) * GraphDisplay.ClientSize.Width
-                Dim PointyNext As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
-                ' Two corners on the line, two on the bottom edge, and the first repeated to close
-                ' the shape.
-                Dim GraphPoints(4) As Point
-                GraphPoints(0) = New Point(PointX, GraphDisplay.ClientSize.Height - Pointy)
-                GraphPoints(1) = New Point(PointXNext, GraphDisplay.ClientSize.Height - PointyNext)
-                GraphPoints(2) = New Point(PointXNext, GraphDisplay.ClientSize.Height)
-                GraphPoints(3) = New Point(PointX, GraphDisplay.ClientSize.Height)
-                GraphPoints(4) = New Point(PointX, GraphDisplay.ClientSize.Height - Pointy)
-                Dim gaphPath As New GraphicsPath
-                gaphPath.AddPolygon(GraphPoints)
-                Dim Brush1 As New SolidBrush(Color.DarkGreen)
-                GraphDisplay.CreateGraphics.FillPath(Brush1, gaphPath)
-
-            Next
-            If _DrawGrid Then
-                Dim q As Integer
-                ' Nine lines at tenths of the height; the top and bottom edges get none.
-                For q = 1 To 9
-                    GraphDisplay.CreateGraphics.DrawLine(Pens.Green, 0, CSng((q / 10) * GraphDisplay.ClientSize.Height), _
-                    GraphDisplay.ClientSize.Width, _
-                      CSng((q / 10) * GraphDisplay.ClientSize.Height))
-                Next
-            End If
+            ' Now draw the graph
 
             Dim i As Integer
+            ' Draws segments from oldest to newest. The last one runs from the newest value back to
+            ' the oldest and starts at the right edge, so it lands outside the box.
             For i = 0 To _MaxPoints
 
                 Dim PointIndex As Integer = _StartPoint + i
 
+
+                ' Wraps around the MaxPoints + 1 slots, e.g. MaxPoints 10, start 7, i 5 gives 12, then
+                ' 1.
                 If PointIndex > _MaxPoints Then
                     PointIndex = 0 + (PointIndex - MaxPoints - 1)
                 End If
 
+                ' VB "/" divides in floating point, so this is a fraction of the width, e.g. MaxPoints
+                ' 10, width 150, i 3 gives 45.
                 Dim PointX As Integer = (i / _MaxPoints) * GraphDisplay.ClientSize.Width
+                ' Height from the bottom: value 50 on a scale of 100 in a 112-pixel box is 56, drawn
+                ' at y = 112 - 56.
                 Dim Pointy As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
 
                 PointIndex += 1
@@ -303,11 +223,95 @@ Public Class ScrollGrid
 
                 Dim PointXNext As Integer = ((i + 1) / _MaxPoints) * GraphDisplay.ClientSize.Width
                 Dim PointyNext As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
-                GraphDisplay.CreateGraphics.DrawLine(Pens.Yellow, PointX, GraphDisplay.ClientSize.Height - Pointy, PointXNext, GraphDisplay.ClientSize.Height - PointyNext)
 
+                Canvas.DrawLine(Pens.Yellow, PointX, GraphDisplay.ClientSize.Height - Pointy, PointXNext, GraphDisplay.ClientSize.Height - PointyNext)
 
             Next
 
+        End Using
+    End Sub
+
+    Private Sub DrawGraph2()
+
+        Try
+            Using GraphPen As New Pen(Color.YellowGreen, 1), Canvas As Graphics = GraphDisplay.CreateGraphics
+
+                Canvas.Clear(Color.Black)
+
+                If _MaxPoints = 0 Or PointBuffer Is Nothing Then
+                    Exit Sub
+                End If
+                Dim c As Integer
+                ' Order matters: fills first, then the grid over them, then the line last so it stays
+                ' on top.
+                For c = 0 To _MaxPoints
+
+                    Dim PointIndex As Integer = _StartPoint + c
+
+                    If PointIndex > _MaxPoints Then
+                        PointIndex = 0 + (PointIndex - MaxPoints - 1)
+                    End If
+                    Dim PointX As Integer = (c / _MaxPoints) * GraphDisplay.ClientSize.Width
+                    Dim Pointy As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
+
+                    PointIndex += 1
+                    If PointIndex > _MaxPoints Then
+                        PointIndex = 0
+                    End If
+
+                    Dim PointXNext As Integer = ((c + 1) / _MaxPoints) * GraphDisplay.ClientSize.Width
+                    Dim PointyNext As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
+                    ' Two corners on the line, two on the bottom edge, and the first repeated to close
+                    ' the shape.
+                    Dim GraphPoints(4) As Point
+                    GraphPoints(0) = New Point(PointX, GraphDisplay.ClientSize.Height - Pointy)
+                    GraphPoints(1) = New Point(PointXNext, GraphDisplay.ClientSize.Height - PointyNext)
+                    GraphPoints(2) = New Point(PointXNext, GraphDisplay.ClientSize.Height)
+                    GraphPoints(3) = New Point(PointX, GraphDisplay.ClientSize.Height)
+                    GraphPoints(4) = New Point(PointX, GraphDisplay.ClientSize.Height - Pointy)
+                    Using gaphPath As New GraphicsPath
+                        gaphPath.AddPolygon(GraphPoints)
+                        Using Brush1 As New SolidBrush(Color.DarkGreen)
+                            Canvas.FillPath(Brush1, gaphPath)
+                        End Using
+                    End Using
+
+                Next
+                If _DrawGrid Then
+                    Dim q As Integer
+                    ' Nine lines at tenths of the height; the top and bottom edges get none.
+                    For q = 1 To 9
+                        Canvas.DrawLine(Pens.Green, 0, CSng((q / 10) * GraphDisplay.ClientSize.Height), _
+                        GraphDisplay.ClientSize.Width, _
+                          CSng((q / 10) * GraphDisplay.ClientSize.Height))
+                    Next
+                End If
+
+                Dim i As Integer
+                For i = 0 To _MaxPoints
+
+                    Dim PointIndex As Integer = _StartPoint + i
+
+                    If PointIndex > _MaxPoints Then
+                        PointIndex = 0 + (PointIndex - MaxPoints - 1)
+                    End If
+
+                    Dim PointX As Integer = (i / _MaxPoints) * GraphDisplay.ClientSize.Width
+                    Dim Pointy As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
+
+                    PointIndex += 1
+                    If PointIndex > _MaxPoints Then
+                        PointIndex = 0
+                    End If
+
+                    Dim PointXNext As Integer = ((i + 1) / _MaxPoints) * GraphDisplay.ClientSize.Width
+                    Dim PointyNext As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
+                    Canvas.DrawLine(Pens.Yellow, PointX, GraphDisplay.ClientSize.Height - Pointy, PointXNext, GraphDisplay.ClientSize.Height - PointyNext)
+
+
+                Next
+
+            End Using
         Catch ex As Exception
 
         End Try
@@ -345,9 +349,9 @@ Public Class ScrollGrid
             Dim StartX As Integer = GraphDisplay.Left + GraphDisplay.Width
             StartY = GraphMaxValue.Top + CInt(GraphMaxValue.Height / 2)
             EndY = GraphMinValue.Top + CInt(GraphMinValue.Height / 2)
-            CreateGraphics.DrawLine(Pens.Black, StartX, StartY, StartX + 8, StartY)
-            CreateGraphics.DrawLine(Pens.Black, StartX + 8, StartY, StartX + 8, EndY)
-            CreateGraphics.DrawLine(Pens.Black, StartX, EndY, StartX + 8, EndY)
+            e.Graphics.DrawLine(Pens.Black, StartX, StartY, StartX + 8, StartY)
+            e.Graphics.DrawLine(Pens.Black, StartX + 8, StartY, StartX + 8, EndY)
+            e.Graphics.DrawLine(Pens.Black, StartX, EndY, StartX + 8, EndY)
         Catch ex As Exception
 
         End Try

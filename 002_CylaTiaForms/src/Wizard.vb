@@ -59,6 +59,9 @@ Public Class Wizard
             ' themselves.
             If CurrentPage.AdvancesAutomatically Then AddHandler CurrentPage.ReadyToAdvance, AddressOf AutomaticallyAdvance
             DisplayCurrentPage()
+        ElseIf CurrentPage IsNot Nothing AndAlso CurrentPage.AdvancesAutomatically Then
+            ' The page stays, so it keeps advancing the wizard when it is ready.
+            AddHandler CurrentPage.ReadyToAdvance, AddressOf AutomaticallyAdvance
         End If
     End Sub
 
@@ -257,18 +260,19 @@ Public Class Wizard
 
     Private Sub PaintPageBorders(ByVal Sender As Object, ByVal Args As PaintEventArgs)
         If PageBorderColor <> Color.Transparent Then
-            Dim Pen As New Pen(PageBorderColor)
-            Dim Panel = DirectCast(Sender, Panel)
+            Using Pen As New Pen(PageBorderColor)
+                Dim Panel = DirectCast(Sender, Panel)
 
-            ' Top and bottom border lines
-            Dim FromTopLeft As New Point(Panel.ClientRectangle.Left, Panel.ClientRectangle.Top)
-            Dim FromTopRight As New Point(Panel.ClientRectangle.Right, Panel.ClientRectangle.Top)
-            ' Bottom is one past the last visible row, hence the -1.
-            Dim FromBottomLeft As New Point(Panel.ClientRectangle.Left, Panel.ClientRectangle.Bottom - 1)
-            Dim FromBottomRight As New Point(Panel.ClientRectangle.Right, Panel.ClientRectangle.Bottom - 1)
+                ' Top and bottom border lines
+                Dim FromTopLeft As New Point(Panel.ClientRectangle.Left, Panel.ClientRectangle.Top)
+                Dim FromTopRight As New Point(Panel.ClientRectangle.Right, Panel.ClientRectangle.Top)
+                ' Bottom is one past the last visible row, hence the -1.
+                Dim FromBottomLeft As New Point(Panel.ClientRectangle.Left, Panel.ClientRectangle.Bottom - 1)
+                Dim FromBottomRight As New Point(Panel.ClientRectangle.Right, Panel.ClientRectangle.Bottom - 1)
 
-            Args.Graphics.DrawLine(Pen, FromTopLeft, FromTopRight)
-            Args.Graphics.DrawLine(Pen, FromBottomLeft, FromBottomRight)
+                Args.Graphics.DrawLine(Pen, FromTopLeft, FromTopRight)
+                Args.Graphics.DrawLine(Pen, FromBottomLeft, FromBottomRight)
+            End Using
         End If
     End Sub
 
@@ -281,12 +285,13 @@ Public Class Wizard
                 Panel.Padding = New Padding(1, Panel.Padding.Top, Panel.Padding.Right, Panel.Padding.Bottom)
             End If
 
-            Dim Pen As New Pen(PageBorderColor)
+            Using Pen As New Pen(PageBorderColor)
 
-            Dim FromTopLeft As New Point(Args.ClipRectangle.Left, Args.ClipRectangle.Top)
-            Dim FromBottomLeft As New Point(Args.ClipRectangle.Left, Args.ClipRectangle.Bottom)
+                Dim FromTopLeft As New Point(Panel.ClientRectangle.Left, Panel.ClientRectangle.Top)
+                Dim FromBottomLeft As New Point(Panel.ClientRectangle.Left, Panel.ClientRectangle.Bottom)
 
-            Args.Graphics.DrawLine(Pen, FromTopLeft, FromBottomLeft)
+                Args.Graphics.DrawLine(Pen, FromTopLeft, FromBottomLeft)
+            End Using
         End If
     End Sub
 
@@ -369,8 +374,8 @@ Public Class Wizard
         Pages.Insert(Index, Page)
         Page.Wizard = Me
         ' Shifting the index keeps CurrentPage on the displayed page. Showing index 2 and
-        ' inserting at 0 moves it to 3.
-        If Index < CurrentPageIndex Then CurrentPageIndex += 1
+        ' inserting at 0 or 2 moves it to 3.
+        If Index <= CurrentPageIndex Then CurrentPageIndex += 1
         CalculateMinimumRequiredPageHostSize()
     End Sub
 
@@ -380,7 +385,7 @@ Public Class Wizard
             Page.Wizard = Me
         Next
 
-        If Index < CurrentPageIndex Then CurrentPageIndex += Pages.Count
+        If Index <= CurrentPageIndex Then CurrentPageIndex += Pages.Count
 
         CalculateMinimumRequiredPageHostSize()
     End Sub
@@ -393,17 +398,38 @@ Public Class Wizard
     End Sub
 
     Public Sub RemovePage(ByVal Index As Integer)
+        If Index = CurrentPageIndex Then RemoveHandler CurrentPage.ReadyToAdvance, AddressOf AutomaticallyAdvance
         Pages.RemoveAt(Index)
         ' Removing a page before the current one moves the index back to keep CurrentPage on the
-        ' same page.
-        If Index < CurrentPageIndex Then CurrentPageIndex -= 1
+        ' same page; removing the current one shows the page in its place.
+        If Index < CurrentPageIndex Then
+            CurrentPageIndex -= 1
+        ElseIf Index = CurrentPageIndex Then
+            ShowPageInPlaceOfRemoved(Index)
+        End If
         CalculateMinimumRequiredPageHostSize()
     End Sub
 
     Public Sub RemovePages(ByVal Index As Integer, ByVal Count As Integer)
+        Dim HoldsCurrentPage As Boolean = Index <= CurrentPageIndex And CurrentPageIndex < Index + Count
+        If HoldsCurrentPage Then RemoveHandler CurrentPage.ReadyToAdvance, AddressOf AutomaticallyAdvance
         Pages.RemoveRange(Index, Count)
-        If Index < CurrentPageIndex Then CurrentPageIndex -= Count
+        If HoldsCurrentPage Then
+            ShowPageInPlaceOfRemoved(Index)
+        ElseIf Index < CurrentPageIndex Then
+            CurrentPageIndex -= Count
+        End If
         CalculateMinimumRequiredPageHostSize()
+    End Sub
+
+    ''' <summary>
+    ''' The page shown was removed: the page now at Index, else the last page, is shown.
+    ''' </summary>
+    Private Sub ShowPageInPlaceOfRemoved(ByVal Index As Integer)
+        CurrentPageIndex = Math.Min(Index, Pages.Count - 1)
+        If CurrentPage Is Nothing Then Exit Sub
+        If CurrentPage.AdvancesAutomatically Then AddHandler CurrentPage.ReadyToAdvance, AddressOf AutomaticallyAdvance
+        DisplayCurrentPage()
     End Sub
 
 

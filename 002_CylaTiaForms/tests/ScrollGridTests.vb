@@ -23,6 +23,11 @@ Public Class ScrollGridTests
             Grid.AddValue(Value)
         Next
         Assert.Equal("125", Grid.GraphMaxValue.Text)
+
+        ' Disposed, it no longer redraws.
+        Dim Redraw As Timer = DirectCast(GetType(ScrollGrid).GetField("RedrawTimer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Grid), Timer)
+        Grid.Dispose()
+        Assert.False(Redraw.Enabled)
     End Sub
 
 End Class

@@ -18,6 +18,12 @@ Public Class WizardTests
     Private Class SelfAdvancingPage
         Inherits WizardPage
 
+        Public Valid As Boolean = True
+
+        Protected Overrides Function ValidatePage() As Boolean
+            Return Valid
+        End Function
+
         Public Overrides ReadOnly Property AdvancesAutomatically() As Boolean
             Get
                 Return True
@@ -84,6 +90,11 @@ Public Class WizardTests
         Wizard.Show()
 
         Assert.False(Wizard.AdvanceToNextPageInWizardButton.Enabled)
+        ' Not valid yet, it stays, and moves on when it is ready again.
+        First.Valid = False
+        First.Done()
+        Assert.Equal("Step 1 of 2", Progress(Wizard))
+        First.Valid = True
         First.Done()
         Assert.Equal("Step 2 of 2", Progress(Wizard))
         Assert.False(Wizard.ReturnToPreviousPageInWizardButton.Enabled)
@@ -118,6 +129,22 @@ Public Class WizardTests
         Wizard.Navigate(WizardNavigation.LastPage)
         Assert.Equal("D", Wizard.PageTitle.Text)
         Assert.Equal("Step 4 of 4", Progress(Wizard))
+
+        ' Pages inserted at the page shown go before it.
+        Wizard.InsertPage(3, New WizardMessagePage("Y", "", ""))
+        Wizard.Navigate(WizardNavigation.PreviousPage)
+        Assert.Equal("Y", Wizard.PageTitle.Text)
+        Wizard.InsertPages(3, New List(Of WizardPage) From {New WizardMessagePage("P", "", ""), New WizardMessagePage("Q", "", "")})
+        Wizard.Navigate(WizardNavigation.NextPage)
+        Assert.Equal("Step 7 of 7", Progress(Wizard))
+
+        ' Removing the page shown shows the one in its place, else the last one.
+        Wizard.RemovePage(6)
+        Assert.Equal("Y", Wizard.PageTitle.Text)
+        Assert.Equal("Step 6 of 6", Progress(Wizard))
+        Wizard.RemovePages(2, 4)
+        Assert.Equal("B", Wizard.PageTitle.Text)
+        Assert.Equal("Step 2 of 2", Progress(Wizard))
     End Sub
 
     <Fact>

@@ -95,6 +95,7 @@ Public Class frmDKSetup
         szError = ValueTable_SetStringProperty("INCLUDEUSERIDENTITY", pszValue, hTable)
 
         ' ACTIVESELECTOR and KEYFILE are written only by cmdUpdate_Click, not here.
+        szError = ValueTable_Save(hTable)
         szError = ValueTable_Close(hTable)
         szError = ValueTable_Free(hTable)
     End Sub
@@ -117,6 +118,8 @@ Public Class frmDKSetup
         szError = ValueTable_SetRowByPropValue("TYPE", "Options", hTable)
         ' With no Options row the form keeps its designer defaults and no selectors are listed.
         If szError <> 1 Then
+            szError = ValueTable_Close(hTable)
+            szError = ValueTable_Free(hTable)
             Exit Sub
         End If
 
@@ -318,8 +321,6 @@ Public Class frmDKSetup
                 Exit Sub
             End If
 
-            lstSelectors.Items.Add(newSel.txtSelectorName.Text)
-
             'Create the actual key file and parse out the public key
 
             Dim keyFilename As String = GetKeyFileName(newSel.txtSelectorName.Text)
@@ -361,7 +362,12 @@ Public Class frmDKSetup
             ValueTable_AddRow(hTable)
             szError = ValueTable_SetStringProperty("SELECTORNAME", newSel.txtSelectorName.Text, hTable)
             szError = ValueTable_SetStringProperty("TYPE", "Selector", hTable)
+            szError = ValueTable_Save(hTable)
+            szError = ValueTable_Close(hTable)
+            szError = ValueTable_Free(hTable)
 
+            ' Listed once its key and row are made.
+            lstSelectors.Items.Add(newSel.txtSelectorName.Text)
             lstSelectors.SetSelected(lstSelectors.Items.Count - 1, True)    'The ListBox control won't fire the SelectedIndexChanged event if the selection doesn't change "novel enough" - we need to call the handler for it manually to set the test mode check value manually
             ' Writes the first DNS-TXT string for the new row and refreshes the output box.
             cmdUpdate.PerformClick()
@@ -431,7 +437,11 @@ Public Class frmDKSetup
         pszValue = selectorStr
         szError = ValueTable_SetRowByPropValue("SELECTORNAME", lstSelectors.SelectedItem, hTable)
         szError = ValueTable_SetStringProperty("DNS-TXT", pszValue, hTable)
-        If chkActiveSelector.Checked Then SetActiveSelector(lstSelectors.SelectedItem)
+        If chkActiveSelector.Checked Then
+            SetActiveSelector(lstSelectors.SelectedItem)
+        ElseIf lstSelectors.SelectedItem = g_activeSelector Then
+            SetActiveSelector("")
+        End If
 
         'Update the options info (a new domain's file has no Options row yet: add it, as SaveSettings does)
         If ValueTable_SetRowByPropValue("TYPE", "Options", hTable) <> 1 Then
@@ -499,6 +509,11 @@ Public Class frmDKSetup
 
         szError = ValueTable_SetRowByPropValue("SELECTORNAME", lstSelectors.SelectedItem, hTable)
         szError = ValueTable_DeleteRow(hTable)
+        ' The stored options no longer name a deleted active selector.
+        If g_activeSelector.Length = 0 AndAlso ValueTable_SetRowByPropValue("TYPE", "Options", hTable) = 1 Then
+            szError = ValueTable_SetStringProperty("KEYFILE", "", hTable)
+            szError = ValueTable_SetStringProperty("ACTIVESELECTOR", "", hTable)
+        End If
         szError = ValueTable_Save(hTable)
         szError = ValueTable_Close(hTable)
         szError = ValueTable_Free(hTable)

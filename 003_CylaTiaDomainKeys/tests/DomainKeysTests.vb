@@ -62,6 +62,7 @@ Public Class DomainKeysTests
                 ValueTable_SetStringProperty(Row(Index), Row(Index + 1), Handle)
             Next
         Next
+        ValueTable_Save(Handle)
         ValueTable_Close(Handle)
     End Sub
 
@@ -229,6 +230,7 @@ Public Class DomainKeysTests
 
     <Fact>
     Public Sub DeleteRemovesTheKeyFileAndRowOnlyAfterYes()
+        StoreRows({"TYPE", "Options", "ACTIVESELECTOR", "s1", "KEYFILE", "s1-example.org.key"})
         StoreSelectorWithKey("s1", "v=DKIM1; ")
         Dim Form As frmDKSetup = Start("example.org")
         Form.chkSignOutgoing.Checked = True
@@ -244,6 +246,9 @@ Public Class DomainKeysTests
         Assert.False(File.Exists(KeyFile("s1")))
         Assert.Null(Stored("SELECTORNAME", "s1", "TYPE"))
         Assert.Empty(Form.lstSelectors.Items)
+        ' It was the active selector: the options name none.
+        Assert.Equal("", Stored("TYPE", "Options", "ACTIVESELECTOR"))
+        Assert.Equal("", Stored("TYPE", "Options", "KEYFILE"))
     End Sub
 
     <Fact>

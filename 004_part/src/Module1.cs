@@ -1133,8 +1133,8 @@ internal partial class Module1
     }
 
     /// <summary>
-    /// The search restarts at position 0 after each replacement. The loop ends when mcy returns the
-    /// value stored at ivm.
+    /// Each search starts after the replacement just made, so a replacement that holds the search
+    /// text is not found again. The loop ends when mcy returns the value stored at ivm.
     /// </summary>
     internal static unsafe void String_FindReplace(std.ah* source, std.ah* find, std.ah* replace)
     {
@@ -1144,7 +1144,7 @@ internal partial class Module1
             do
             {
                 mcs(source, num, mcw(find), replace);
-                num = mcy(source, find, 0ul);
+                num = mcy(source, find, num + mcw(replace));
             }
             while ((long)num != *(long*)ivm);
         }

@@ -602,9 +602,17 @@ internal partial class Module1
         return result;
     }
 
+    /// <summary>
+    /// This is the negation of RECENT.
+    /// </summary>
     internal unsafe static int IMAP_Search_OLD(MESSAGECOMMANDPACK* MessageCommand, sbyte** SearchBuffer)
     {
-        int result = 1;
+        int result;
+        if (IMAP_Search_RECENT(MessageCommand, SearchBuffer) == 0) {
+            result = 1;
+        } else {
+            result = 0;
+        }
         return result;
     }
 
@@ -1115,8 +1123,8 @@ internal partial class Module1
     }
 
     /// <summary>
-    /// A file entry matches only if every non-empty filter agrees: Server and IPAddress compare
-    /// without case and are skipped when empty, and a PortNumber of -1 means any port.
+    /// A file entry matches only if every non-empty filter agrees: Protocol, Server and IPAddress
+    /// compare without case and are skipped when empty, and a PortNumber of -1 means any port.
     /// </summary>
     internal unsafe static int SessionExists(sbyte* Server, sbyte* Protocol, sbyte* IPAddress, int PortNumber, sbyte* szFileServer, sbyte* szFileProtocol, sbyte* szFileIPAddress, int FilePortNumber)
     {
@@ -1124,7 +1132,6 @@ internal partial class Module1
         if (matches != 0 && *Protocol != 0 && _stricmp(szFileProtocol, Protocol) != 0) {
             matches = 0;
         }
-        matches = 1;
         if (matches != 0 && *Server != 0 && _stricmp(szFileServer, Server) != 0) {
             matches = 0;
         }

@@ -813,12 +813,21 @@ internal partial class Module1
         }
     }
     /// <summary>
-    /// This calls the _Ex form with a null item, which sends the call straight back to the non-_Ex
-    /// path.
+    /// The release that the _Ex form hands a value to when it has no store index item: the value
+    /// is freed here, and 1 means something was freed. A null value gives 0.
     /// </summary>
     internal static unsafe int StoreItem_FreeProperty(void* ItemValue)
     {
-        int result = StoreItem_FreeProperty_Ex(ItemValue, null);
+        int result;
+        if (ItemValue != null)
+        {
+            free(ItemValue);
+            result = 1;
+        }
+        else 
+        {
+            result = 0;
+        }
         return result;
     }
     internal static unsafe int StoreFolder_InsertItem(STOREINDEXTYPE* StoreIndex, sbyte* IndexItemKey, int LoadMode)

@@ -90,9 +90,9 @@ Namespace CylaTia.Administration
 
     ''' <summary>
     ''' Tables of rows of named string properties, each kept in a file of the configuration
-    ''' directory and reached through a handle. Every change is written to the file at once, so
-    ''' that a handle opened later sees it. Property names are not case-sensitive. The functions
-    ''' return 1 on success.
+    ''' directory and reached through a handle. Changes reach the file on Save, so that a handle
+    ''' opened later sees them; a handle closed unsaved loses them. Property names are not
+    ''' case-sensitive. The functions return 1 on success.
     ''' </summary>
     Public Class ValueTable
 
@@ -158,7 +158,6 @@ Namespace CylaTia.Administration
             Dim Opened As Table = Tables(Handle)
             Opened.Rows.Add(NewRow())
             Opened.Current = Opened.Rows.Count - 1
-            Opened.Write()
             Return 1
         End Function
 
@@ -177,7 +176,6 @@ Namespace CylaTia.Administration
             Dim Opened As Table = Tables(Handle)
             If Opened.Row Is Nothing Then Return 0
             Opened.Row(PropertyName) = Value
-            Opened.Write()
             Return 1
         End Function
 
@@ -197,7 +195,6 @@ Namespace CylaTia.Administration
             If Opened.Row Is Nothing Then Return 0
             Opened.Rows.RemoveAt(Opened.Current)
             Opened.Current = -1
-            Opened.Write()
             Return 1
         End Function
 

@@ -107,6 +107,8 @@ Namespace Diagnostics
 
             Set(ByVal value As String)
                 _WindowsServiceID = value
+                ' A controller of the service named before is dropped.
+                _Controller = Nothing
                 UpdateConnections()
             End Set
         End Property
@@ -223,9 +225,9 @@ Namespace Diagnostics
         Protected Overrides Sub OnVisibleChanged(ByVal e As System.EventArgs)
             MyBase.OnVisibleChanged(e)
 
-            ' Polling stops while the monitor is hidden. Showing it restarts the timer and
-            ' refreshes at once.
-            UpdateTimer.Enabled = Me.visible
+            ' Polling stops while the monitor is hidden. Showing it restarts the timer, if its
+            ' auto-update box is ticked, and refreshes at once.
+            UpdateTimer.Enabled = Me.Visible And MonitorTitle.AutoUpdateCheckbox.Checked
 
             If Me.Visible Then UpdateConnections()
         End Sub
@@ -310,6 +312,9 @@ Namespace Diagnostics
                                 ActiveConnectionsList.Enabled = True
                             End If
                         Catch
+                            ' The status could not be read: as when there is no controller.
+                            MonitorTitle.StatusLabel.Text = "Unknown"
+                            ActiveConnectionsList.Enabled = True
                         End Try
                     End If
                 End If
@@ -357,10 +362,11 @@ Namespace Diagnostics
                 Dim StatusFile As FileInfo = New FileInfo(System.IO.Path.Combine(CylaTiaConfiguration.LoggingDirectory.FullName, FileName & ".TXT"))
 
                 If StatusFile.Exists Then
+                    Dim objFileReader As System.IO.StreamReader = Nothing
                     Try
                         ' FileShare.ReadWrite lets the file be opened while another process still
                         ' has it open for writing.
-                        Dim objFileReader As New System.IO.StreamReader(StatusFile.Open(FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+                        objFileReader = New System.IO.StreamReader(StatusFile.Open(FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
 
                         If objFileReader.EndOfStream = False Then
                             Dim CurrentLine As String = objFileReader.ReadLine()
@@ -442,6 +448,7 @@ Namespace Diagnostics
 
                         objFileReader.Close()
                     Catch
+                        If objFileReader IsNot Nothing Then objFileReader.Close()
                         List.Columns.Clear()
                         List.Items.Clear()
                     End Try
