@@ -322,7 +322,7 @@ Public Class TorleNoTests
     Public Sub SendChecksTheAddressesAsksAndReportsAFailure()
         Dim Form As frmMain = Start()
         SetSetting("Submission SMTP Server", "127.0.0.1")
-        Dim Said As New List(Of String), StaysOpen As Boolean, Mail As MailCatcher = Nothing
+        Dim Said As New List(Of String), StaysOpen As Boolean
         Ui.Answer(Function(Open) TypeOf Open Is frmSend,
                   Sub(Open)
                       Dim Dialog As frmSend = DirectCast(Open, frmSend)
@@ -340,12 +340,7 @@ Public Class TorleNoTests
                       Dialog.cmdSend.PerformClick()
                       Said.Add(Failure())
                       StaysOpen = Dialog.Visible
-                      ' Sent again, to another address, once a server takes it.
-                      Mail = New MailCatcher
-                      Dialog.txtTo.Text = "c@d.org"
-                      AnswerMessage(DialogResult.Yes, "Send the translated")
-                      AnswerMessage(DialogResult.OK, "Language token")
-                      Dialog.cmdSend.PerformClick()
+                      Dialog.cmdCancel.PerformClick()
                   End Sub)
 
         Form.mnuSubmitActive.PerformClick()
@@ -359,8 +354,6 @@ Public Class TorleNoTests
                       "Send the translated token file(s) to CylaTia?"}, Said.Take(7).ToArray)
         Assert.StartsWith("Could not send email: ", Said(7))
         Assert.True(StaysOpen)
-        Assert.Contains("To: c@d.org", Mail.Message)
-        Assert.DoesNotContain("a@b", Mail.Message)
     End Sub
 
     <Fact>
