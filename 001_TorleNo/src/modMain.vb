@@ -103,7 +103,8 @@ Module modMain
 
         For vIndex = 1 To vNumItems
             strAddress = GetListItem(AddressList, strDelimiter, vIndex)
-            ' The output is wrapped in delimiters, so the first and last addresses are matched whole too.
+            ' The output is wrapped in delimiters, so the first and last addresses are matched
+            ' whole too.
             If Not InStr(1, strDelimiter & strOutput & strDelimiter, strDelimiter & strAddress & strDelimiter, CompareMethod.Text) >= 1 Then
                 If Len(strOutput) <= 0 Then
                     strOutput = strAddress
