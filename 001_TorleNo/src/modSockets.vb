@@ -13,7 +13,7 @@ Public Const SOCK_STREAM As Short = 1
 Public Const FIONREAD As Integer = &H4004667F
 Public Const SOCKET_ERROR As Short = -1
 
-Public Structure ivWSAData
+Public Structure WSADATA
     Dim Version As Short
     Dim HighVersion As Short
     <VBFixedArray(256)> Dim Description() As Byte
@@ -28,7 +28,7 @@ Public Structure ivWSAData
     End Sub
 End Structure
 
-Public Structure ivSockAddr
+Public Structure SOCKADDR_IN
     Dim sin_family As Short
     Dim sin_port As Short
     Dim sin_addr As Integer
@@ -37,7 +37,7 @@ End Structure
 
 Public Declare Function WSAGetLastError Lib "WSOCK32.DLL" () As Integer
 
-Public Declare Function WSAStartup Lib "wsock32" (ByVal wVersionRequired As Integer, ByRef lpWSAData As ivWSAData) As Integer
+Public Declare Function WSAStartup Lib "wsock32" (ByVal wVersionRequired As Integer, ByRef lpWSAData As WSADATA) As Integer
 
 Public Declare Function WSACleanup Lib "wsock32" () As Integer
 
@@ -47,16 +47,16 @@ Public Declare Function closesocket Lib "wsock32" (ByVal s As Integer) As Intege
 
 Public Declare Function htons Lib "wsock32" (ByVal hostshort As Integer) As Short
 
-Public Declare Function bind Lib "wsock32" (ByVal s As Integer, ByRef addr As ivSockAddr, ByVal namelen As Integer) As Integer
+Public Declare Function bind Lib "wsock32" (ByVal s As Integer, ByRef addr As SOCKADDR_IN, ByVal namelen As Integer) As Integer
 
 Public Function WinsockStart() As Integer
-Dim WSAData As ivWSAData
-    WinsockStart = WSAStartup(&H101s, WSAData)
+Dim WSAData As WSADATA
+    WinsockStart = WSAStartup(WS_VERSION_REQD, WSAData)
 End Function
 
 Public Declare Function inet_addr Lib "wsock32" (ByVal cp As String) As Integer
 
-Public Declare Function socketconnect Lib "wsock32" Alias "connect" (ByVal s As Integer, ByRef addr As ivSockAddr, ByVal namelen As Integer) As Integer
+Public Declare Function socketconnect Lib "wsock32" Alias "connect" (ByVal s As Integer, ByRef addr As SOCKADDR_IN, ByVal namelen As Integer) As Integer
 
 Public Declare Function ioctlsocket Lib "wsock32" (ByVal s As Integer, ByVal cmd As Integer, ByRef argp As Integer) As Short
 
