@@ -19,7 +19,7 @@ Module modConfig
 		Dim lpMinimumApplicationAddress As Integer
 		Dim lpMaximumApplicationAddress As Integer
 		Dim dwActiveProcessorMask As Integer
-		Dim dwNumberOrfProcessors As Integer
+		Dim dwNumberOfProcessors As Integer
 		Dim dwProcessorType As Integer
 		Dim dwAllocationGranularity As Integer
 		Dim dwReserved As Integer
@@ -254,7 +254,7 @@ ErrorTrap:
 		
 		GetSystemInfo(objSys)
 		' This returns the processor count that Windows reports in SYSTEM_INFO.
-		GetNumCPUs = objSys.dwNumberOrfProcessors
+		GetNumCPUs = objSys.dwNumberOfProcessors
 		
 	End Function
 	

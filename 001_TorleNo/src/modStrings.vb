@@ -30,7 +30,7 @@ Dim strSingleField As String
 Dim strGUID As String
 Dim idx As Short
 Dim Temp As String
-Dim LeadingZero As Short
+Dim ActualLen As Short
 Dim ExpectedLen As Short
 
     On Error GoTo GUIDError
@@ -39,19 +39,19 @@ Dim ExpectedLen As Short
     If Ret = S_OK Then
         strGUID = ""
         strN1 = Hex(GuidValue.Data1)
-        LeadingZero = Len(strN1)
+        ActualLen = Len(strN1)
         ExpectedLen = 2 * Len(GuidValue.Data1)
-        strN1 = LeadingZeros(ExpectedLen, LeadingZero) & strN1
+        strN1 = LeadingZeros(ExpectedLen, ActualLen) & strN1
 
         strN2 = Hex(GuidValue.Data2)
-        LeadingZero = Len(strN2)
+        ActualLen = Len(strN2)
         ExpectedLen = 2 * Len(GuidValue.Data2)
-        strN2 = LeadingZeros(ExpectedLen, LeadingZero) & Trim$(strN2)
+        strN2 = LeadingZeros(ExpectedLen, ActualLen) & Trim$(strN2)
 
         strN3 = Hex(GuidValue.Data3)
-        LeadingZero = Len(strN3)
+        ActualLen = Len(strN3)
         ExpectedLen = 2 * Len(GuidValue.Data3)
-        strN3 = LeadingZeros(ExpectedLen, LeadingZero) & Trim$(strN3)
+        strN3 = LeadingZeros(ExpectedLen, ActualLen) & Trim$(strN3)
         strSingleField = strN1 & strN2 & strN3
 
         For idx = 0 To 7
