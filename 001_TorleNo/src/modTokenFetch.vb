@@ -2,15 +2,15 @@ Option Strict Off
 Option Explicit On
 Partial Module modTokenFetch
 
-Public Function GetNewLanguageFile(ByRef RemoteLibaryURL As String) As String
-    GetNewLanguageFile = PostInfo(RemoteLibaryURL)
+Public Function GetNewLanguageFile(ByRef RemoteLibraryURL As String) As String
+    GetNewLanguageFile = PostInfo(RemoteLibraryURL)
 End Function
 
 Public Sub FetchTokenUpdate(ByVal sApplication As String, ByVal sBase As String, ByVal sFile As String)
 Dim sRemoteURL As String
 Dim Res As Boolean
 
-    sRemoteURL = GetRegistryString("SOFTWARE\CylaTia\CylaTia", "Token Update URL", "http://www.vendorsite.example/Tools/") & sApplication & "/bases/" & sBase & "/Languages/" & Replace(sFile, ".map", ".map")
+    sRemoteURL = GetRegistryString("SOFTWARE\CylaTia\CylaTia", "Token Update URL", "http://www.vendorsite.example/Tools/") & sApplication & "/bases/" & sBase & "/Languages/" & sFile
     Res = GetTokenFiles(sFile, sRemoteURL, False)
     If Not Res Then
         MsgBox("Unable to fetch language token")
