@@ -13,16 +13,13 @@ Partial Friend Class frmMain
     End Sub
 
     Private Sub cmdApply_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdApply.Click
-        Dim iCount As Short
-        Dim sCurrent As String
-        Dim sContent As String
         Dim sValue As String
 
         Windows.Forms.Cursor.Current = Cursors.WaitCursor
         BatchMergeLanguageTokens(gApplication, lstBases.Text, lstLanguages.Text)
         ' Generation above runs even when no language ID is found. An empty ID only skips adding
         ' the language to the web application's list.
-        sValue = EnumerateLanguageID(gApplication, CStr(lstLanguages.Text), lstBases.Text)
+        sValue = EnumerateLanguageID(gApplication, lstLanguages.Text, lstBases.Text)
 
         If Not (sValue = "") Then
             Call AddToWebAppLanguageList(gApplication, lstLanguages.Text, sValue)
@@ -39,8 +36,6 @@ Partial Friend Class frmMain
     End Sub
 
     Private Sub cmdRemoveToken_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRemoveToken.Click
-        Dim lLineNumber As Integer
-
         ' lbxTokens.Text is the selected token name, so removal needs a selection.
         If lbxTokens.SelectedIndex >= 0 Then
             frmAddToken.RemoveToken(GetTokenFilePath(), lbxTokens.Text)
@@ -58,7 +53,7 @@ Partial Friend Class frmMain
     ''' vbCrLf &amp; "b". An empty file gives "".
     ''' </summary>
     Private Function GetFileDataAsText(ByVal TextFileName As String) As String
-        Dim XX As Object
+        Dim sLine As String
         Dim iFile As Object
 
         Dim sContent As String
@@ -69,11 +64,11 @@ Partial Friend Class frmMain
         sContent = ""
 
         Do While Not EOF(iFile)
-            XX = LineInput(iFile)
+            sLine = LineInput(iFile)
             If Len(sContent) <= 0 Then
-                sContent = XX
+                sContent = sLine
             Else
-                sContent = sContent & vbCrLf & XX
+                sContent = sContent & vbCrLf & sLine
             End If
         Loop
 
@@ -242,9 +237,6 @@ Partial Friend Class frmMain
     End Sub
 
     Public Sub mnuNewLanguage_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuNewLanguage.Click
-        Dim sCurrent As String
-        Dim sContent As String
-        Dim sFile As String
         Dim sLangCode As String = ""
         Dim sLangName As String = ""
 

@@ -7,7 +7,7 @@ Partial Friend Class frmWait
 	Private Sub frmWait_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		
 		' Load runs once the window handle exists, so it can be passed here.
-		SetTopMostWindow((CInt(Me.Handle.ToInt32())), True)
+		SetTopMostWindow(Me.Handle.ToInt32(), True)
 		
 	End Sub
 End Class
