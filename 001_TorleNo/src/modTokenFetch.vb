@@ -3,7 +3,7 @@ Option Explicit On
 Partial Module modTokenFetch
 
 Public Function GetNewLanguageFile(ByRef RemoteLibraryURL As String) As String
-    GetNewLanguageFile = PostInfo(RemoteLibraryURL)
+    GetNewLanguageFile = GetDocument(RemoteLibraryURL)
 End Function
 
 Public Sub FetchTokenUpdate(ByVal sApplication As String, ByVal sBase As String, ByVal sFile As String)
