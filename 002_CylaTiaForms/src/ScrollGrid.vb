@@ -206,7 +206,7 @@ Public Class ScrollGrid
                 ' Wraps around the MaxPoints + 1 slots, e.g. MaxPoints 10, start 7, i 5 gives 12, then
                 ' 1.
                 If PointIndex > _MaxPoints Then
-                    PointIndex = 0 + (PointIndex - MaxPoints - 1)
+                    PointIndex = PointIndex - _MaxPoints - 1
                 End If
 
                 ' VB "/" divides in floating point, so this is a fraction of the width, e.g. MaxPoints
@@ -214,7 +214,7 @@ Public Class ScrollGrid
                 Dim PointX As Integer = (i / _MaxPoints) * GraphDisplay.ClientSize.Width
                 ' Height from the bottom: value 50 on a scale of 100 in a 112-pixel box is 56, drawn
                 ' at y = 112 - 56.
-                Dim Pointy As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
+                Dim PointY As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
 
                 PointIndex += 1
                 If PointIndex > _MaxPoints Then
@@ -222,9 +222,9 @@ Public Class ScrollGrid
                 End If
 
                 Dim PointXNext As Integer = ((i + 1) / _MaxPoints) * GraphDisplay.ClientSize.Width
-                Dim PointyNext As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
+                Dim PointYNext As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
 
-                Canvas.DrawLine(Pens.Yellow, PointX, GraphDisplay.ClientSize.Height - Pointy, PointXNext, GraphDisplay.ClientSize.Height - PointyNext)
+                Canvas.DrawLine(Pens.Yellow, PointX, GraphDisplay.ClientSize.Height - PointY, PointXNext, GraphDisplay.ClientSize.Height - PointYNext)
 
             Next
 
@@ -249,10 +249,10 @@ Public Class ScrollGrid
                     Dim PointIndex As Integer = _StartPoint + c
 
                     If PointIndex > _MaxPoints Then
-                        PointIndex = 0 + (PointIndex - MaxPoints - 1)
+                        PointIndex = PointIndex - _MaxPoints - 1
                     End If
                     Dim PointX As Integer = (c / _MaxPoints) * GraphDisplay.ClientSize.Width
-                    Dim Pointy As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
+                    Dim PointY As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
 
                     PointIndex += 1
                     If PointIndex > _MaxPoints Then
@@ -260,19 +260,19 @@ Public Class ScrollGrid
                     End If
 
                     Dim PointXNext As Integer = ((c + 1) / _MaxPoints) * GraphDisplay.ClientSize.Width
-                    Dim PointyNext As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
+                    Dim PointYNext As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
                     ' Two corners on the line, two on the bottom edge, and the first repeated to close
                     ' the shape.
                     Dim GraphPoints(4) As Point
-                    GraphPoints(0) = New Point(PointX, GraphDisplay.ClientSize.Height - Pointy)
-                    GraphPoints(1) = New Point(PointXNext, GraphDisplay.ClientSize.Height - PointyNext)
+                    GraphPoints(0) = New Point(PointX, GraphDisplay.ClientSize.Height - PointY)
+                    GraphPoints(1) = New Point(PointXNext, GraphDisplay.ClientSize.Height - PointYNext)
                     GraphPoints(2) = New Point(PointXNext, GraphDisplay.ClientSize.Height)
                     GraphPoints(3) = New Point(PointX, GraphDisplay.ClientSize.Height)
-                    GraphPoints(4) = New Point(PointX, GraphDisplay.ClientSize.Height - Pointy)
-                    Using gaphPath As New GraphicsPath
-                        gaphPath.AddPolygon(GraphPoints)
-                        Using Brush1 As New SolidBrush(Color.DarkGreen)
-                            Canvas.FillPath(Brush1, gaphPath)
+                    GraphPoints(4) = New Point(PointX, GraphDisplay.ClientSize.Height - PointY)
+                    Using GraphPath As New GraphicsPath
+                        GraphPath.AddPolygon(GraphPoints)
+                        Using FillBrush As New SolidBrush(Color.DarkGreen)
+                            Canvas.FillPath(FillBrush, GraphPath)
                         End Using
                     End Using
 
@@ -293,11 +293,11 @@ Public Class ScrollGrid
                     Dim PointIndex As Integer = _StartPoint + i
 
                     If PointIndex > _MaxPoints Then
-                        PointIndex = 0 + (PointIndex - MaxPoints - 1)
+                        PointIndex = PointIndex - _MaxPoints - 1
                     End If
 
                     Dim PointX As Integer = (i / _MaxPoints) * GraphDisplay.ClientSize.Width
-                    Dim Pointy As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
+                    Dim PointY As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
 
                     PointIndex += 1
                     If PointIndex > _MaxPoints Then
@@ -305,8 +305,8 @@ Public Class ScrollGrid
                     End If
 
                     Dim PointXNext As Integer = ((i + 1) / _MaxPoints) * GraphDisplay.ClientSize.Width
-                    Dim PointyNext As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
-                    Canvas.DrawLine(Pens.Yellow, PointX, GraphDisplay.ClientSize.Height - Pointy, PointXNext, GraphDisplay.ClientSize.Height - PointyNext)
+                    Dim PointYNext As Integer = (PointBuffer(PointIndex) / _MaxValue) * GraphDisplay.ClientSize.Height
+                    Canvas.DrawLine(Pens.Yellow, PointX, GraphDisplay.ClientSize.Height - PointY, PointXNext, GraphDisplay.ClientSize.Height - PointYNext)
 
 
                 Next
