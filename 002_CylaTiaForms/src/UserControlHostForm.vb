@@ -123,8 +123,7 @@ Public Class UserControlHostForm
         Dim WindowSizeWithoutHostedControl As Size = TrimmingSize
 
         ' A control reporting an empty preferred size falls back to its current size.
-        Dim ControlSize As Size = DirectCast(IIf(UserControl.PreferredSize.IsEmpty, _
-                                          UserControl.Size, UserControl.PreferredSize), Size)
+        Dim ControlSize As Size = If(UserControl.PreferredSize.IsEmpty, UserControl.Size, UserControl.PreferredSize)
 
         Me.Size = ControlSize + WindowSizeWithoutHostedControl
 
@@ -227,9 +226,7 @@ Public Class UserControlHostForm
 
     Private Sub ApplyHostedControl()
         If Not AppliableHostedControl Is Nothing Then
-
-            Dim Appliable As IAppliable = DirectCast(HostedControl, IAppliable)
-            Appliable.Apply()
+            AppliableHostedControl.Apply()
         End If
     End Sub
 

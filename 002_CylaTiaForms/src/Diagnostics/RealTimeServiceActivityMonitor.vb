@@ -65,7 +65,7 @@ Namespace Diagnostics
         Public Property ServiceDisplayName() As String
             Get
                 ' Falls back to ServiceName when no display name has been set.
-                Return CType(IIf(String.IsNullOrEmpty(_ServiceDisplayName), ServiceName, _ServiceDisplayName), String)
+                Return If(String.IsNullOrEmpty(_ServiceDisplayName), ServiceName, _ServiceDisplayName)
             End Get
             Set(ByVal value As String)
                 _ServiceDisplayName = value
@@ -93,7 +93,7 @@ Namespace Diagnostics
         ''' <returns>Integer representation of the number of current connections to be monitored, i.e. rows in the list</returns>
         Public Property Connections() As Integer
             Get
-                Return CInt(_Connections)
+                Return _Connections
             End Get
             Set(ByVal ConnectionValue As Integer)
                 _Connections = ConnectionValue
@@ -242,7 +242,7 @@ Namespace Diagnostics
 
             ' 31 is the title bar height, so the collapsed monitor shows only the title. 296 is
             ' the expanded height.
-            Me.Height = CInt(IIf(ActivityDisplaySplitContainer.Visible, 296, 31))
+            Me.Height = If(ActivityDisplaySplitContainer.Visible, 296, 31)
 
             ' ItemResized is raised only here, so a container can re-lay out its monitors after a
             ' toggle.
@@ -271,11 +271,11 @@ Namespace Diagnostics
                 MonitorTitle.ErrorLabel.Hide()
 
                 'Otherwise, get the current data
-                Dim ServicePipeLibrary As String = Path.Combine(CylaTiaConfiguration.ApplicationDirectory.FullName, "MEAINFY.DLL")
+                Dim NotificationLibrary As String = Path.Combine(CylaTiaConfiguration.ApplicationDirectory.FullName, "MEAINFY.DLL")
 
                 ' Without the notification library, the lists are disabled, and below they are
                 ' cleared instead of filled.
-                If File.Exists(ServicePipeLibrary) = False Then
+                If File.Exists(NotificationLibrary) = False Then
                     ActiveConnectionsList.Enabled = False
 
                     MonitorTitle.StatusLabel.Text = "Unknown"
@@ -407,7 +407,7 @@ Namespace Diagnostics
 
                                     ' The first field is the item text, and the remaining fields
                                     ' fill subitems from index 1.
-                                    Dim FirstCell As String = CStr(cells.Dequeue)
+                                    Dim FirstCell As String = cells.Dequeue
 
                                     If List.Items.Count <= rowIndex Then
                                         row = List.Items.Add(FirstCell)
@@ -418,7 +418,7 @@ Namespace Diagnostics
 
                                     Dim CellIndex As Integer = 1
                                     While cells.Count > 0
-                                        Dim Cell As String = CStr(cells.Dequeue)
+                                        Dim Cell As String = cells.Dequeue
 
                                         If (row.SubItems.Count <= CellIndex) Then
                                             row.SubItems.Add(Cell)
@@ -426,7 +426,7 @@ Namespace Diagnostics
                                             row.SubItems(CellIndex).Text = Cell
                                         End If
 
-                                        CellIndex = cellIndex + 1
+                                        CellIndex = CellIndex + 1
                                     End While
 
                                     ' This removes subitems left over from a longer row at the
