@@ -27,7 +27,7 @@ Public Class frmDKSetup
         LoadSettings(g_postoffice, g_currentDomain)
     End Sub
 
-    Function GetConfigFileName(ByVal domain As String)
+    Function GetConfigFileName(ByVal domain As String) As String
         ' For domain "example.com" this gives "DKIM-example.com.SYS". Each domain has its own
         ' file, holding one Options row plus one row per selector.
         Return "DKIM-" & domain & ".SYS"
@@ -35,24 +35,23 @@ Public Class frmDKSetup
 
     Private Sub SaveSettings(ByVal postoffice As String, ByVal domain As String)
         Dim hTable As Int64
-        Dim ValueTable As New ValueTable
-        Dim szError As Int64
+        Dim lError As Int64
         Dim pszValue As String = ""
 
         'Open the global option file
-        szError = ValueTable_OpenConfigFile(GetConfigFileName(domain), hTable)
-        If szError <> 1 Then
+        lError = ValueTable_OpenConfigFile(GetConfigFileName(domain), hTable)
+        If lError <> 1 Then
             MsgBox("Error opening option value table.")
             Exit Sub
         End If
 
         'Set the row by the table name
-        szError = ValueTable_SetRowByPropValue("TYPE", "Options", hTable)
+        lError = ValueTable_SetRowByPropValue("TYPE", "Options", hTable)
         ' A file without an Options row gets one added and tagged, so the properties below always
         ' have a row to go to.
-        If szError <> 1 Then
-            szError = ValueTable_AddRow(hTable)
-            szError = ValueTable_SetStringProperty("TYPE", "Options", hTable)
+        If lError <> 1 Then
+            lError = ValueTable_AddRow(hTable)
+            lError = ValueTable_SetStringProperty("TYPE", "Options", hTable)
         End If
 
         If chkSignOutgoing.Checked Then
@@ -60,24 +59,24 @@ Public Class frmDKSetup
         Else
             pszValue = "0"
         End If
-        szError = ValueTable_SetStringProperty("SIGN", pszValue, hTable)
+        lError = ValueTable_SetStringProperty("SIGN", pszValue, hTable)
 
         pszValue = lstEncryptAlgorithm.SelectedItem
-        szError = ValueTable_SetStringProperty("HASHALGORITHM", pszValue, hTable)
+        lError = ValueTable_SetStringProperty("HASHALGORITHM", pszValue, hTable)
 
         If optHeaderRelaxed.Checked Then
             pszValue = "relaxed"
         Else
             pszValue = "simple"
         End If
-        szError = ValueTable_SetStringProperty("HEADERCANONICALIZATION", pszValue, hTable)
+        lError = ValueTable_SetStringProperty("HEADERCANONICALIZATION", pszValue, hTable)
 
         If optBodyRelaxed.Checked Then
             pszValue = "relaxed"
         Else
             pszValue = "simple"
         End If
-        szError = ValueTable_SetStringProperty("BODYCANONICALIZATION", pszValue, hTable)
+        lError = ValueTable_SetStringProperty("BODYCANONICALIZATION", pszValue, hTable)
 
         If chkBodyLength.Checked Then
             pszValue = numBodyLengthLimit.Value.ToString()
@@ -85,65 +84,63 @@ Public Class frmDKSetup
             ' "-1" is the no-limit marker that LoadSettings reads back as an unchecked box.
             pszValue = "-1"
         End If
-        szError = ValueTable_SetStringProperty("LIMITBODYHASHLENGTH", pszValue, hTable)
+        lError = ValueTable_SetStringProperty("LIMITBODYHASHLENGTH", pszValue, hTable)
 
         If chkUserIdentity.Checked Then
             pszValue = "1"
         Else
             pszValue = "0"
         End If
-        szError = ValueTable_SetStringProperty("INCLUDEUSERIDENTITY", pszValue, hTable)
+        lError = ValueTable_SetStringProperty("INCLUDEUSERIDENTITY", pszValue, hTable)
 
         ' ACTIVESELECTOR and KEYFILE are written only by cmdUpdate_Click, not here.
-        szError = ValueTable_Save(hTable)
-        szError = ValueTable_Close(hTable)
-        szError = ValueTable_Free(hTable)
+        lError = ValueTable_Save(hTable)
+        lError = ValueTable_Close(hTable)
+        lError = ValueTable_Free(hTable)
     End Sub
 
     Private Sub LoadSettings(ByVal postoffice As String, ByVal domain As String)
         Dim hTable As Int64
-        Dim ValueTable As New ValueTable
-
-        Dim szError As Int64
+        Dim lError As Int64
         Dim pszValue As String = ""
 
         'Open the global option file
-        szError = ValueTable_OpenConfigFile(GetConfigFileName(domain), hTable)
-        If szError <> 1 Then
+        lError = ValueTable_OpenConfigFile(GetConfigFileName(domain), hTable)
+        If lError <> 1 Then
             MsgBox("Error opening option value table.")
             Exit Sub
         End If
 
         'Set the row by the table name
-        szError = ValueTable_SetRowByPropValue("TYPE", "Options", hTable)
+        lError = ValueTable_SetRowByPropValue("TYPE", "Options", hTable)
         ' With no Options row the form keeps its designer defaults and no selectors are listed.
-        If szError <> 1 Then
-            szError = ValueTable_Close(hTable)
-            szError = ValueTable_Free(hTable)
+        If lError <> 1 Then
+            lError = ValueTable_Close(hTable)
+            lError = ValueTable_Free(hTable)
             Exit Sub
         End If
 
-        szError = ValueTable_GetStringProperty("SIGN", pszValue, False, hTable)
+        lError = ValueTable_GetStringProperty("SIGN", pszValue, False, hTable)
         chkSignOutgoing.Checked = (pszValue = "1")
 
-        szError = ValueTable_GetStringProperty("HASHALGORITHM", pszValue, False, hTable)
+        lError = ValueTable_GetStringProperty("HASHALGORITHM", pszValue, False, hTable)
         If pszValue.Length > 0 Then
             lstEncryptAlgorithm.SelectedItem = pszValue
         End If ' Not setting is valid, so dont check it.
 
-        szError = ValueTable_GetStringProperty("HEADERCANONICALIZATION", pszValue, False, hTable)
+        lError = ValueTable_GetStringProperty("HEADERCANONICALIZATION", pszValue, False, hTable)
         ' Any value other than "relaxed", including empty, selects simple.
         optHeaderRelaxed.Checked = (pszValue = "relaxed")
         optHeaderSimple.Checked = Not optHeaderRelaxed.Checked
 
-        szError = ValueTable_GetStringProperty("BODYCANONICALIZATION", pszValue, False, hTable)
+        lError = ValueTable_GetStringProperty("BODYCANONICALIZATION", pszValue, False, hTable)
         optBodyRelaxed.Checked = (pszValue = "relaxed")
         optBodySimple.Checked = Not optBodyRelaxed.Checked
 
-        szError = ValueTable_GetStringProperty("LIMITBODYHASHLENGTH", pszValue, False, hTable)
+        lError = ValueTable_GetStringProperty("LIMITBODYHASHLENGTH", pszValue, False, hTable)
         ' Only a nonzero status updates the checkbox. Otherwise the designer default stays. "-1"
         ' means no limit, matching what SaveSettings writes.
-        If szError <> 0 Then
+        If lError <> 0 Then
             chkBodyLength.Checked = Not (pszValue = "-1")
 
             If chkBodyLength.Checked Then
@@ -151,22 +148,22 @@ Public Class frmDKSetup
             End If
         End If
 
-        szError = ValueTable_GetStringProperty("INCLUDEUSERIDENTITY", pszValue, False, hTable)
+        lError = ValueTable_GetStringProperty("INCLUDEUSERIDENTITY", pszValue, False, hTable)
         chkUserIdentity.Checked = (pszValue = "1")
 
-        szError = ValueTable_GetStringProperty("ACTIVESELECTOR", pszValue, False, hTable)
+        lError = ValueTable_GetStringProperty("ACTIVESELECTOR", pszValue, False, hTable)
         SetActiveSelector(pszValue)
 
         'load selectors
-        szError = ValueTable_FindFirstRow(hTable)
+        lError = ValueTable_FindFirstRow(hTable)
         ' Every row is scanned. Rows whose SELECTORNAME read does not return 1 are skipped.
-        While (szError = 1)
-            szError = ValueTable_GetStringProperty("SELECTORNAME", pszValue, False, hTable)
-            If szError = 1 Then
+        While (lError = 1)
+            lError = ValueTable_GetStringProperty("SELECTORNAME", pszValue, False, hTable)
+            If lError = 1 Then
                 lstSelectors.Items.Add(pszValue)
             End If
 
-            szError = ValueTable_FindNextRow(hTable)
+            lError = ValueTable_FindNextRow(hTable)
         End While
 
         ' Called explicitly because setting Checked raises CheckedChanged only when the value
@@ -174,22 +171,20 @@ Public Class frmDKSetup
         ' state.
         EnableSignControls(chkSignOutgoing.Checked)
 
-        szError = ValueTable_Close(hTable)
-        szError = ValueTable_Free(hTable)
+        lError = ValueTable_Close(hTable)
+        lError = ValueTable_Free(hTable)
 
     End Sub
 
     Private Sub LoadSelectorSettings(ByVal postoffice As String, ByVal domain As String, ByVal selector As String, ByVal hTable As Int64)
-        Dim ValueTable As New ValueTable
-
         Dim pszValue As String = ""
-        Dim szError As Integer
+        Dim lError As Integer
 
         'Set the row by the table name
         ValueTable_SetRowByPropValue("SELECTORNAME", selector, hTable)
 
         'load selector dns data string
-        szError = ValueTable_GetStringProperty("DNS-TXT", pszValue, False, hTable)
+        lError = ValueTable_GetStringProperty("DNS-TXT", pszValue, False, hTable)
 
         ' The stored string never holds the key. It is read from the key file on every load and
         ' appended after the trailing "; ", e.g. "v=DKIM1; t=y; " becomes "v=DKIM1; t=y;
@@ -236,9 +231,9 @@ Public Class frmDKSetup
     End Sub
 
     Private Sub EnableSignControls(ByVal bEnabled As Boolean)
-        Dim err As Integer
-        For err = 0 To (pnlSignControls.Controls.Count - 1)
-            pnlSignControls.Controls(err).Enabled = bEnabled
+        Dim i As Integer
+        For i = 0 To (pnlSignControls.Controls.Count - 1)
+            pnlSignControls.Controls(i).Enabled = bEnabled
         Next
 
         ' The four selector controls depend on a list selection as well, so their state is worked
@@ -277,13 +272,12 @@ Public Class frmDKSetup
         chkActiveSelector.Enabled = bEnable
     End Sub
     Private Sub lstSelectors_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstSelectors.SelectedIndexChanged
-        Dim ValueTable As New ValueTable
-        Dim szError As Int64
+        Dim lError As Int64
         Dim hTable As Int64
 
         'Open the global option file
-        szError = ValueTable_OpenConfigFile(GetConfigFileName(g_currentDomain), hTable)
-        If szError <> 1 Then
+        lError = ValueTable_OpenConfigFile(GetConfigFileName(g_currentDomain), hTable)
+        If lError <> 1 Then
             MsgBox("Error opening option value table.")
             Exit Sub
         End If
@@ -294,9 +288,9 @@ Public Class frmDKSetup
             chkActiveSelector.Checked = (lstSelectors.SelectedItem = g_activeSelector)
         End If
 
-        szError = ValueTable_Save(hTable)
-        szError = ValueTable_Close(hTable)
-        szError = ValueTable_Free(hTable)
+        lError = ValueTable_Save(hTable)
+        lError = ValueTable_Close(hTable)
+        lError = ValueTable_Free(hTable)
 
         EnableSelectorControls(Not lstSelectors.SelectedItem = Nothing)
     End Sub
@@ -347,24 +341,21 @@ Public Class frmDKSetup
             g_publicKey = GetPublicKey(newSel.txtSelectorName.Text)
             g_keySize = newSel.optKeySize.SelectedItem
 
-            Dim ValueTable As New ValueTable
-            Dim szError As Int64
+            Dim lError As Int64
             Dim hTable As Int64
-            Dim pszValue As String
-            pszValue = ""
 
             'Open the global option file
-            szError = ValueTable_OpenConfigFile(GetConfigFileName(g_currentDomain), hTable)
-            If szError <> 1 Then
+            lError = ValueTable_OpenConfigFile(GetConfigFileName(g_currentDomain), hTable)
+            If lError <> 1 Then
                 MsgBox("Error opening option value table.")
                 Exit Sub
             End If
             ValueTable_AddRow(hTable)
-            szError = ValueTable_SetStringProperty("SELECTORNAME", newSel.txtSelectorName.Text, hTable)
-            szError = ValueTable_SetStringProperty("TYPE", "Selector", hTable)
-            szError = ValueTable_Save(hTable)
-            szError = ValueTable_Close(hTable)
-            szError = ValueTable_Free(hTable)
+            lError = ValueTable_SetStringProperty("SELECTORNAME", newSel.txtSelectorName.Text, hTable)
+            lError = ValueTable_SetStringProperty("TYPE", "Selector", hTable)
+            lError = ValueTable_Save(hTable)
+            lError = ValueTable_Close(hTable)
+            lError = ValueTable_Free(hTable)
 
             ' Listed once its key and row are made.
             lstSelectors.Items.Add(newSel.txtSelectorName.Text)
@@ -412,16 +403,15 @@ Public Class frmDKSetup
 
     Private Sub cmdUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpdate.Click
 
-        Dim ValueTable As New ValueTable
-        Dim szError As Int64
+        Dim lError As Int64
         Dim hTable As Int64
         Dim pszValue As String
         pszValue = ""
 
         If lstSelectors.SelectedItem Is Nothing Then Exit Sub
         'Open the global option file
-        szError = ValueTable_OpenConfigFile(GetConfigFileName(g_currentDomain), hTable)
-        If szError <> 1 Then
+        lError = ValueTable_OpenConfigFile(GetConfigFileName(g_currentDomain), hTable)
+        If lError <> 1 Then
             MsgBox("Error opening option value table.")
             Exit Sub
         End If
@@ -435,8 +425,8 @@ Public Class frmDKSetup
         If txtNotes.Text.Length > 0 Then selectorStr = selectorStr & "n=" & txtNotes.Text & "; "
 
         pszValue = selectorStr
-        szError = ValueTable_SetRowByPropValue("SELECTORNAME", lstSelectors.SelectedItem, hTable)
-        szError = ValueTable_SetStringProperty("DNS-TXT", pszValue, hTable)
+        lError = ValueTable_SetRowByPropValue("SELECTORNAME", lstSelectors.SelectedItem, hTable)
+        lError = ValueTable_SetStringProperty("DNS-TXT", pszValue, hTable)
         If chkActiveSelector.Checked Then
             SetActiveSelector(lstSelectors.SelectedItem)
         ElseIf lstSelectors.SelectedItem = g_activeSelector Then
@@ -445,23 +435,23 @@ Public Class frmDKSetup
 
         'Update the options info (a new domain's file has no Options row yet: add it, as SaveSettings does)
         If ValueTable_SetRowByPropValue("TYPE", "Options", hTable) <> 1 Then
-            szError = ValueTable_AddRow(hTable)
-            szError = ValueTable_SetStringProperty("TYPE", "Options", hTable)
+            lError = ValueTable_AddRow(hTable)
+            lError = ValueTable_SetStringProperty("TYPE", "Options", hTable)
         End If
 
         'Update the active selector info (in case the user changed the selector without clicking update)
         pszValue = GetKeyFileName(g_activeSelector)
-        szError = ValueTable_SetStringProperty("KEYFILE", pszValue, hTable)
+        lError = ValueTable_SetStringProperty("KEYFILE", pszValue, hTable)
         pszValue = g_activeSelector
-        szError = ValueTable_SetStringProperty("ACTIVESELECTOR", pszValue, hTable)
+        lError = ValueTable_SetStringProperty("ACTIVESELECTOR", pszValue, hTable)
 
         ' Moves the row back to the selected selector and refreshes txtOutput with the key
         ' appended.
         LoadSelectorSettings(g_postoffice, g_currentDomain, lstSelectors.SelectedItem, hTable)
 
-        szError = ValueTable_Save(hTable)
-        szError = ValueTable_Close(hTable)
-        szError = ValueTable_Free(hTable)
+        lError = ValueTable_Save(hTable)
+        lError = ValueTable_Close(hTable)
+        lError = ValueTable_Free(hTable)
 
 
     End Sub
@@ -474,8 +464,6 @@ Public Class frmDKSetup
     Private Sub cmdDeleteSelector_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteSelector.Click
 
         If lstSelectors.SelectedItems.Count <= 0 Then Exit Sub
-        Dim sysOptions As New SystemOption
-
         'If the selector is currently in use, its config file will need to be updated.
 
         Dim nReturn As Integer
@@ -494,29 +482,26 @@ Public Class frmDKSetup
         If lstSelectors.SelectedItem = g_activeSelector Then SetActiveSelector("")
 
         'Now we have done some basic processing, see if we need to update the default selector value
-        Dim ValueTable As New ValueTable
-        Dim szError As Int64
+        Dim lError As Int64
         Dim hTable As Int64
-        Dim pszValue As String
-        pszValue = ""
 
         'Open the global option file
-        szError = ValueTable_OpenConfigFile(GetConfigFileName(g_currentDomain), hTable)
-        If szError <> 1 Then
+        lError = ValueTable_OpenConfigFile(GetConfigFileName(g_currentDomain), hTable)
+        If lError <> 1 Then
             MsgBox("Error opening option value table.")
             Exit Sub
         End If
 
-        szError = ValueTable_SetRowByPropValue("SELECTORNAME", lstSelectors.SelectedItem, hTable)
-        szError = ValueTable_DeleteRow(hTable)
+        lError = ValueTable_SetRowByPropValue("SELECTORNAME", lstSelectors.SelectedItem, hTable)
+        lError = ValueTable_DeleteRow(hTable)
         ' The stored options no longer name a deleted active selector.
         If g_activeSelector.Length = 0 AndAlso ValueTable_SetRowByPropValue("TYPE", "Options", hTable) = 1 Then
-            szError = ValueTable_SetStringProperty("KEYFILE", "", hTable)
-            szError = ValueTable_SetStringProperty("ACTIVESELECTOR", "", hTable)
+            lError = ValueTable_SetStringProperty("KEYFILE", "", hTable)
+            lError = ValueTable_SetStringProperty("ACTIVESELECTOR", "", hTable)
         End If
-        szError = ValueTable_Save(hTable)
-        szError = ValueTable_Close(hTable)
-        szError = ValueTable_Free(hTable)
+        lError = ValueTable_Save(hTable)
+        lError = ValueTable_Close(hTable)
+        lError = ValueTable_Free(hTable)
 
         lstSelectors.Items.Remove(lstSelectors.SelectedItem)
 
