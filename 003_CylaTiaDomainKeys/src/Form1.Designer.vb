@@ -35,7 +35,7 @@ Partial Class Form1
         Me.TextBox1 = New System.Windows.Forms.TextBox
         Me.Label7 = New System.Windows.Forms.Label
         Me.cmdUpdate = New System.Windows.Forms.Button
-        Me.txtReportAddresss = New System.Windows.Forms.TextBox
+        Me.txtReportAddress = New System.Windows.Forms.TextBox
         Me.Label5 = New System.Windows.Forms.Label
         Me.Label4 = New System.Windows.Forms.Label
         Me.txtNotes = New System.Windows.Forms.TextBox
@@ -153,7 +153,7 @@ Partial Class Form1
         Me.TabPage2.Controls.Add(Me.Label7)
         Me.TabPage2.Controls.Add(Me.Label6)
         Me.TabPage2.Controls.Add(Me.cmdUpdate)
-        Me.TabPage2.Controls.Add(Me.txtReportAddresss)
+        Me.TabPage2.Controls.Add(Me.txtReportAddress)
         Me.TabPage2.Controls.Add(Me.Label5)
         Me.TabPage2.Controls.Add(Me.Label4)
         Me.TabPage2.Controls.Add(Me.txtNotes)
@@ -197,12 +197,12 @@ Partial Class Form1
         Me.cmdUpdate.Text = "Update"
         Me.cmdUpdate.UseVisualStyleBackColor = True
         '
-        'txtReportAddresss
+        'txtReportAddress
         '
-        Me.txtReportAddresss.Location = New System.Drawing.Point(312, 223)
-        Me.txtReportAddresss.Name = "txtReportAddresss"
-        Me.txtReportAddresss.Size = New System.Drawing.Size(140, 20)
-        Me.txtReportAddresss.TabIndex = 30
+        Me.txtReportAddress.Location = New System.Drawing.Point(312, 223)
+        Me.txtReportAddress.Name = "txtReportAddress"
+        Me.txtReportAddress.Size = New System.Drawing.Size(140, 20)
+        Me.txtReportAddress.TabIndex = 30
         '
         'Label5
         '
@@ -318,7 +318,7 @@ Partial Class Form1
     Friend WithEvents chkVerifyIncoming As System.Windows.Forms.CheckBox
     Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
     Friend WithEvents cmdUpdate As System.Windows.Forms.Button
-    Friend WithEvents txtReportAddresss As System.Windows.Forms.TextBox
+    Friend WithEvents txtReportAddress As System.Windows.Forms.TextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents txtNotes As System.Windows.Forms.TextBox

@@ -24,10 +24,8 @@ Public Class NewSelector
             Exit Sub
         End If
 
-        Dim oValueTable As New Administration.ValueTable
-        Dim sConfigFile, sConfigObject As String
+        Dim sConfigFile As String
 
-        sConfigObject = ""
         sConfigFile = frmDKSetup.GetConfigFileName(frmDKSetup.g_currentDomain)
 
         ' Only 1 counts as success; nothing is open yet on failure, so there is nothing to

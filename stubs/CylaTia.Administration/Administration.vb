@@ -83,12 +83,6 @@ Namespace CylaTia.Administration
     End Class
 
     ''' <summary>
-    ''' The server's system options; its callers only create it.
-    ''' </summary>
-    Public Class SystemOption
-    End Class
-
-    ''' <summary>
     ''' Tables of rows of named string properties, each kept in a file of the configuration
     ''' directory and reached through a handle. Changes reach the file on Save, so that a handle
     ''' opened later sees them; a handle closed unsaved loses them. Property names are not
