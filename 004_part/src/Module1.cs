@@ -1,14 +1,14 @@
 internal partial class Module1
 {
     /// <summary>
-    /// The result is 1 (allowed) or 0 (refused), based on the double that iyu returns for the
+    /// The result is 1 (allowed) or 0 (refused), based on the double that GetProtocolVersion returns for the
     /// request. Each comparison is a strict "greater than". A value of exactly 12.1 therefore fails
     /// the 12.1 tier, and exactly 14 fails the 14 tier. For example, 14.0 passes verb 53 in
     /// namespace 4 but fails verb 55.
     /// </summary>
     internal static unsafe int NamespaceIsSupported(AS_HTTPRequest* Request, int lNS, int lVerb)
     {
-        double sVersionNumber = iyu(Request);
+        double sVersionNumber = GetProtocolVersion(Request);
         switch (lNS)
         {
             case 4:
@@ -166,21 +166,21 @@ internal partial class Module1
 
     internal static unsafe void DestroyString(std.nl* p)
     {
-        mcd((std.ah*)p);
+        StringDestruct((std.ah*)p);
     }
 
     internal static unsafe void DestroyString(std.nm* p)
     {
-        mcd((std.ah*)p);
+        StringDestruct((std.ah*)p);
     }
 
     /// <summary>
-    /// Bit 0 of s decides whether the block itself is freed after kfb runs. With the bit clear,
+    /// Bit 0 of s decides whether the block itself is freed after EventResponseDestruct runs. With the bit clear,
     /// only the contents are destroyed. p is returned either way.
     /// </summary>
     internal static unsafe void* DeleteEventResponse(AS_EventResponse* p, uint s)
     {
-        kfb(p);
+        EventResponseDestruct(p);
         if ((s & 1u) != 0u)
         {
             delete((void*)p);
@@ -308,25 +308,25 @@ internal partial class Module1
     }
 
     /// <summary>
-    /// Storage is updated only when mcx returns false. Otherwise 0 is returned without calling ltu.
+    /// Storage is updated only when StringEmpty returns false. Otherwise 0 is returned without calling UpdateDeviceFolderStorage_Ex.
     /// </summary>
     internal static unsafe int UpdateDeviceFolderStorage(std.ah* storageRoot, sbyte* Postoffice, sbyte* Mailbox, sbyte* Folder, sbyte* DeviceID)
     {
         int result = 0;
-        if (!mcx(storageRoot))
+        if (!StringEmpty(storageRoot))
         {
-            result = ltu(storageRoot, Postoffice, Mailbox, Folder, DeviceID, false);
+            result = UpdateDeviceFolderStorage_Ex(storageRoot, Postoffice, Mailbox, Folder, DeviceID, false);
         }
         return result;
     }
 
     /// <summary>
-    /// Same rule as DeleteEventResponse: jvx always runs, and bit 0 of s decides whether the memory
+    /// Same rule as DeleteEventResponse: FolderSyncItemDestruct always runs, and bit 0 of s decides whether the memory
     /// is freed.
     /// </summary>
     internal static unsafe void* DeleteFolderSyncItem(FOLDERSYNCITEMTYPE* p, uint s)
     {
-        jvx(p);
+        FolderSyncItemDestruct(p);
         if ((s & 1u) != 0u)
         {
             delete((void*)p);
@@ -335,11 +335,11 @@ internal partial class Module1
     }
 
     /// <summary>
-    /// Same rule: jhm always runs, and bit 0 of s decides whether the memory is freed.
+    /// Same rule: ItemListDestruct always runs, and bit 0 of s decides whether the memory is freed.
     /// </summary>
     internal static unsafe void* DeleteItemList(std.im* p, uint s)
     {
-        jhm(p);
+        ItemListDestruct(p);
         if ((s & 1u) != 0u)
         {
             delete((void*)p);
@@ -503,7 +503,7 @@ internal partial class Module1
 
     internal static unsafe sbyte* strstr(sbyte* _Str, sbyte* _SubStr)
     {
-        return njd(_Str, _SubStr);
+        return CrtStrStr(_Str, _SubStr);
     }
 
     internal static unsafe int UtcTime1(tm* _Tm, long* _Time)
@@ -534,17 +534,17 @@ internal partial class Module1
         uint flag = 0u;
         if (lpszHeaders != null)
         {
-            sbyte* ptr = njc(lpszHeaders, 32);
+            sbyte* ptr = strchr(lpszHeaders, 32);
             if (ptr != null)
             {
-                // This is the byte offset of the pointer njc returned. When it is 3, mcr receives
+                // This is the byte offset of the pointer strchr returned. When it is 3, StringAssign receives
                 // the first 3 bytes of the headers.
                 int index = (int)(ptr - lpszHeaders);
                 // The unsigned subtraction accepts offsets 1 through 19 only. An offset of 0 wraps
                 // to a huge value and is rejected, so an empty prefix is never copied.
                 if ((uint)(index - 1) <= 18u)
                 {
-                    mcr(sVerb, lpszHeaders, (ulong)index);
+                    StringAssign(sVerb, lpszHeaders, (ulong)index);
                     flag = 1u;
                 }
             }
@@ -583,7 +583,7 @@ internal partial class Module1
 
     internal static unsafe sbyte* strrchr(sbyte* _Str, int _Ch)
     {
-        return nje(_Str, _Ch);
+        return CrtStrRChr(_Str, _Ch);
     }
 
     internal static unsafe int MoveFile(sbyte* lpExistingFileName, sbyte* lpNewFileName)
@@ -709,12 +709,12 @@ internal partial class Module1
 
     internal static unsafe void DestroyString(std.qc* p)
     {
-        mcd((std.ah*)p);
+        StringDestruct((std.ah*)p);
     }
 
     internal static unsafe void DestroyString(std.qd* p)
     {
-        mcd((std.ah*)p);
+        StringDestruct((std.ah*)p);
     }
 
     internal static unsafe int AbuseRegister_ValidEvent(sbyte* IPAddress)
@@ -939,7 +939,7 @@ internal partial class Module1
 
     internal static unsafe void DestroyNamespaceArray(NSArrayType* p)
     {
-        ksy((std.rk*)p);
+        NamespaceArrayDestruct((std.rk*)p);
     }
 
     internal static unsafe int PublishDualContentInCalendars(MESSAGECOMMANDPACK* MessageCommand)
@@ -1072,7 +1072,7 @@ internal partial class Module1
 
     internal static unsafe void DestroyMessageObject(MESSAGEOBJECTTYPE* p)
     {
-        mhz(p);
+        MessageObjectDestruct(p);
     }
 
     internal static unsafe int DAV_MsgUNLOCK(MESSAGECOMMANDPACK* MessageCommand, std.ah* Response)
@@ -1102,7 +1102,7 @@ internal partial class Module1
 
     internal static unsafe uint FileDataTimeoutCheckThread(void* lpFileDataCache)
     {
-        kyn((FileDataCache*)lpFileDataCache);
+        FileDataCacheTimeoutCheck((FileDataCache*)lpFileDataCache);
         return 1u;
     }
 
@@ -1134,24 +1134,24 @@ internal partial class Module1
 
     /// <summary>
     /// Each search starts after the replacement just made, so a replacement that holds the search
-    /// text is not found again. The loop ends when mcy returns the value stored at ivm.
+    /// text is not found again. The loop ends when StringFind returns the value stored at StringNpos.
     /// </summary>
     internal static unsafe void String_FindReplace(std.ah* source, std.ah* find, std.ah* replace)
     {
         ulong num;
-        if ((long)(num = mcy(source, find, 0ul)) != *(long*)ivm)
+        if ((long)(num = StringFind(source, find, 0ul)) != *(long*)StringNpos)
         {
             do
             {
-                mcs(source, num, mcw(find), replace);
-                num = mcy(source, find, num + mcw(replace));
+                StringReplace(source, num, StringSize(find), replace);
+                num = StringFind(source, find, num + StringSize(replace));
             }
-            while ((long)num != *(long*)ivm);
+            while ((long)num != *(long*)StringNpos);
         }
     }
 
     /// <summary>
-    /// Returns null if allocation fails. If kzx throws, the raw block is freed before the exception
+    /// Returns null if allocation fails. If MessageCommandPackConstruct throws, the raw block is freed before the exception
     /// is rethrown, so a failed construction leaks nothing.
     /// </summary>
     internal static unsafe MESSAGECOMMANDPACK* MessageCommandPack_Alloc(int Context)
@@ -1163,7 +1163,7 @@ internal partial class Module1
         }
         try
         {
-            return kzx(memory, Context);
+            return MessageCommandPackConstruct(memory, Context);
         }
         catch
         {
@@ -1195,12 +1195,12 @@ internal partial class Module1
 
     internal static unsafe void DestroyString(std.ta* p)
     {
-        mcd((std.ah*)p);
+        StringDestruct((std.ah*)p);
     }
 
     internal static unsafe void DestroyString(std.tb* p)
     {
-        mcd((std.ah*)p);
+        StringDestruct((std.ah*)p);
     }
 
     internal static unsafe void FreeContainerProxy(std.td* p)
