@@ -80,7 +80,7 @@ internal partial class Module1
 
     internal unsafe static void MessageObjectDestruct(MESSAGEOBJECTTYPE* self)
     {
-        rxk(self);
+        Destruct(self);
     }
 
     internal unsafe static int SetBodyPartCacheMemory(BODYPARTCACHETYPE* BPCache, void* BPBuffer, int cbBPBuffer)
@@ -99,7 +99,7 @@ internal partial class Module1
     internal unsafe static bool ElementListIteratorNotEqual(std.le.lf* self, std.le.lf* _Right)
     {
         int flag;
-        if (!qkj(self, _Right)) {
+        if (!Equal(self, _Right)) {
             flag = 1;
         } else {
             flag = 0;
@@ -120,7 +120,7 @@ internal partial class Module1
 
     internal unsafe static void ElementListNodeDestruct(std.ll* self)
     {
-        qjy((std.lm*)self);
+        Destruct((std.lm*)self);
     }
 
     /// <summary>
@@ -204,13 +204,13 @@ internal partial class Module1
 
     internal unsafe static std.lr* ElementIteratorBaseDefault(std.lr* self)
     {
-        pgd((std._Iterator_base_aux*)self);
+        DefaultConstruct((std._Iterator_base_aux*)self);
         return self;
     }
 
     internal unsafe static std.ls* ElementConstIteratorBaseDefault(std.ls* self)
     {
-        pgd((std._Iterator_base_aux*)self);
+        DefaultConstruct((std._Iterator_base_aux*)self);
         return self;
     }
 
@@ -291,7 +291,7 @@ internal partial class Module1
 
     internal unsafe static void StringAllocatorConstruct(std.dw* self, std.aj* _Ptr, std.aj* _Val)
     {
-        qml(_Ptr, _Val);
+        Construct(_Ptr, _Val);
     }
 
     internal unsafe static std.aj* StringIteratorUnchecked(std.aj** _It, std._Unchanged_checked_iterator_base_type_tag __unnamed001)
@@ -389,7 +389,7 @@ internal partial class Module1
 
     internal unsafe static void NotificationQueuePop(std.ie* self)
     {
-        qnd((std.ig*)self);
+        Destruct((std.ig*)self);
     }
 
     internal unsafe static ME_NOTIFICATION_TYPE** NotificationAllocatorAllocate(std.ik* self, ulong _Count)
@@ -446,7 +446,7 @@ internal partial class Module1
 
     internal unsafe static std.ly* NotificationDequeConstIteratorDefault(std.ly* self)
     {
-        pgd((std._Iterator_base_aux*)self);
+        DefaultConstruct((std._Iterator_base_aux*)self);
         return self;
     }
 
@@ -514,7 +514,7 @@ internal partial class Module1
 
     internal unsafe static void SocketsPackDestruct(MESocketsPackType* self)
     {
-        qoj(self);
+        Destruct(self);
     }
 
     internal unsafe static long MakeTime64B(tm* _Tm)
@@ -733,7 +733,7 @@ internal partial class Module1
 
     internal unsafe static void AbuseListDestruct(std.mc* self)
     {
-        qph((std.mb*)self);
+        Destruct((std.mb*)self);
     }
 
     /// <summary>
@@ -753,12 +753,12 @@ internal partial class Module1
 
     internal unsafe static void AbuseStringDestructA(std.md* self)
     {
-        rsz((std.aj*)self);
+        Destruct((std.aj*)self);
     }
 
     internal unsafe static void AbuseStringDestructB(std.me* self)
     {
-        rsz((std.aj*)self);
+        Destruct((std.aj*)self);
     }
 
     internal unsafe static int AbuseRegister_ValidEvent(sbyte* IPAddress)
@@ -784,7 +784,7 @@ internal partial class Module1
     internal unsafe static bool AbuseListIteratorNotEqual(std.mb.const_iterator* self, std.mb.const_iterator* _Right)
     {
         int flag;
-        if (!qpp(self, _Right)) {
+        if (!Equal(self, _Right)) {
             flag = 1;
         } else {
             flag = 0;
@@ -810,7 +810,7 @@ internal partial class Module1
 
     internal unsafe static void AbuseTreeNodeBaseDestruct(std.mj* self)
     {
-        qqp((std.ml*)self);
+        Destruct((std.ml*)self);
     }
 
     internal unsafe static std.aj* AbuseNodeKey(std.mi._Node* _Pnode)
@@ -837,14 +837,14 @@ internal partial class Module1
     }
 
     /// <summary>
-    /// This walks down the child link returned by qqb until the value read through qpx is non-zero,
+    /// This walks down the child link returned by RightNodeRef until the value read through NilFlag is non-zero,
     /// and returns the last node reached. The starting node must be a real node, not the end
     /// marker.
     /// </summary>
     internal unsafe static std.mi._Node* AbuseTreeMax(std.mi._Node* _Pnode)
     {
-        while (*qpx(*qqb(_Pnode)) == 0) {
-            _Pnode = *qqb(_Pnode);
+        while (*NilFlag(*RightNodeRef(_Pnode)) == 0) {
+            _Pnode = *RightNodeRef(_Pnode);
         }
         std.mi._Node* result = _Pnode;
         return result;
@@ -855,7 +855,7 @@ internal partial class Module1
     /// </summary>
     internal unsafe static std.mi._Node* AbuseTreeMin(std.mi._Node* _Pnode)
     {
-        while (*qpx(*AbuseNodeLeft(_Pnode)) == 0) {
+        while (*NilFlag(*AbuseNodeLeft(_Pnode)) == 0) {
             _Pnode = *AbuseNodeLeft(_Pnode);
         }
         std.mi._Node* result = _Pnode;
@@ -945,7 +945,7 @@ internal partial class Module1
 
     internal unsafe static std.mp* AbuseConstIteratorDefault(std.mp* self)
     {
-        pgd((std._Iterator_base_aux*)self);
+        DefaultConstruct((std._Iterator_base_aux*)self);
         return self;
     }
 
@@ -1221,7 +1221,7 @@ internal partial class Module1
     internal unsafe static bool NotificationEntryListIteratorNotEqual(std.mx.my* self, std.mx.my* _Right)
     {
         int flag;
-        if (!qtl(self, _Right)) {
+        if (!Equal(self, _Right)) {
             flag = 1;
         } else {
             flag = 0;
@@ -1242,7 +1242,7 @@ internal partial class Module1
 
     internal unsafe static void NotificationEntryListNodeDestruct(std.nd* self)
     {
-        qth((std.ne*)self);
+        Destruct((std.ne*)self);
     }
 
     /// <summary>
@@ -1308,13 +1308,13 @@ internal partial class Module1
 
     internal unsafe static std.ni* NotificationEntryConstIteratorDefault(std.ni* self)
     {
-        pgd((std._Iterator_base_aux*)self);
+        DefaultConstruct((std._Iterator_base_aux*)self);
         return self;
     }
 
     internal unsafe static void NotificationEntryAllocatorConstruct(std.na* self, NotificationEntry* _Ptr, NotificationEntry* _Val)
     {
-        qum(_Ptr, _Val);
+        Construct(_Ptr, _Val);
     }
 
     internal unsafe static void NotificationEntryNodeAllocatorDestroy(std.nf* self, std.nd._Node* _Ptr)

@@ -11,14 +11,14 @@ internal partial class Module1
         std.dp.iterator* result = self;
         return result;
     }
-    internal static unsafe int rht(a.cz* _Dest, sbyte* _Source)
+    internal static unsafe int CopyToBuffer(a.cz* _Dest, sbyte* _Source)
     {
         // The 256 bound must match the real size of the a.cz destination, or strcpy_s can overrun
         // or reject input that would fit.
         int result = strcpy_s((sbyte*)_Dest, 256ul, _Source);
         return result;
     }
-    internal static unsafe int rhu(a.ca* _Dest, sbyte* _Source)
+    internal static unsafe int CopyToBuffer(a.ca* _Dest, sbyte* _Source)
     {
         // The 64 bound must match the size of the a.ca destination.
         int result = strcpy_s((sbyte*)_Dest, 64ul, _Source);
@@ -30,11 +30,11 @@ internal partial class Module1
         std.qk* result = retval;
         return result;
     }
-    internal static unsafe void rik(std.ju* self, StoreCopyTransactionData** _Ptr, StoreCopyTransactionData** _Val)
+    internal static unsafe void Construct(std.ju* self, StoreCopyTransactionData** _Ptr, StoreCopyTransactionData** _Val)
     {
-        rio(_Ptr, _Val);
+        Construct(_Ptr, _Val);
     }
-    internal static unsafe ulong rim(std.ju* self)
+    internal static unsafe ulong MaxSize(std.ju* self)
     {
         // This cap is 2^61 - 1, the largest count of 8-byte elements whose byte size fits in 64
         // bits. The branch always picks it, because it is positive.
@@ -51,7 +51,7 @@ internal partial class Module1
         ulong result = count;
         return result;
     }
-    internal static unsafe void rio(StoreCopyTransactionData** _Ptr, StoreCopyTransactionData** _Val)
+    internal static unsafe void Construct(StoreCopyTransactionData** _Ptr, StoreCopyTransactionData** _Val)
     {
         StoreCopyTransactionData** slot;
         void* place = (void*)_Ptr;
@@ -197,34 +197,34 @@ internal partial class Module1
     /// The MSXML serialiser sends backup, restore, recover, age, exists and delete to the shared
     /// IndexXML routines, the same ones the stream serialiser uses.
     /// </summary>
-    internal static unsafe void rke(MSXMLStoreIndexSerialiser* self, sbyte* FolderPath)
+    internal static unsafe void BackupSerialisation(MSXMLStoreIndexSerialiser* self, sbyte* FolderPath)
     {
         IndexXMLBackupSerialisation(FolderPath);
     }
     [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)]
-    internal static unsafe bool rkf(MSXMLStoreIndexSerialiser* self, sbyte* FolderPath)
+    internal static unsafe bool RestoreSerialisationBackup(MSXMLStoreIndexSerialiser* self, sbyte* FolderPath)
     {
         bool result = IndexXMLRestoreSerialisationBackup(FolderPath);
         return result;
     }
     [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)]
-    internal static unsafe bool rkg(MSXMLStoreIndexSerialiser* self, sbyte* FolderPath)
+    internal static unsafe bool RecoverSerialisation(MSXMLStoreIndexSerialiser* self, sbyte* FolderPath)
     {
         bool result = IndexXMLRecoverSerialisation(FolderPath);
         return result;
     }
-    internal static unsafe uint rkh(MSXMLStoreIndexSerialiser* self, sbyte* FolderPath)
+    internal static unsafe uint GetBackupAge(MSXMLStoreIndexSerialiser* self, sbyte* FolderPath)
     {
         uint result = IndexXMLGetBackupAge(FolderPath);
         return result;
     }
     [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)]
-    internal static unsafe bool rki(MSXMLStoreIndexSerialiser* self, sbyte* FolderPath)
+    internal static unsafe bool BackupExists(MSXMLStoreIndexSerialiser* self, sbyte* FolderPath)
     {
         bool result = IndexXMLBackupExists(FolderPath);
         return result;
     }
-    internal static unsafe void rkj(MSXMLStoreIndexSerialiser* self, sbyte* FolderPath)
+    internal static unsafe void DeleteBackupSerialisation(MSXMLStoreIndexSerialiser* self, sbyte* FolderPath)
     {
         IndexXMLDeleteBackupSerialisation(FolderPath);
     }
@@ -246,34 +246,34 @@ internal partial class Module1
         bool result = true;
         return result;
     }
-    internal static unsafe void rkz(StreamXMLStoreIndexSerialiser* self, sbyte* FolderPath)
+    internal static unsafe void BackupSerialisation(StreamXMLStoreIndexSerialiser* self, sbyte* FolderPath)
     {
         IndexXMLBackupSerialisation(FolderPath);
     }
     [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)]
-    internal static unsafe bool rla(StreamXMLStoreIndexSerialiser* self, sbyte* FolderPath)
+    internal static unsafe bool RestoreSerialisationBackup(StreamXMLStoreIndexSerialiser* self, sbyte* FolderPath)
     {
         bool result = IndexXMLRestoreSerialisationBackup(FolderPath);
         return result;
     }
     [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)]
-    internal static unsafe bool rlb(StreamXMLStoreIndexSerialiser* self, sbyte* FolderPath)
+    internal static unsafe bool RecoverSerialisation(StreamXMLStoreIndexSerialiser* self, sbyte* FolderPath)
     {
         bool result = IndexXMLRecoverSerialisation(FolderPath);
         return result;
     }
-    internal static unsafe uint rlc(StreamXMLStoreIndexSerialiser* self, sbyte* FolderPath)
+    internal static unsafe uint GetBackupAge(StreamXMLStoreIndexSerialiser* self, sbyte* FolderPath)
     {
         uint result = IndexXMLGetBackupAge(FolderPath);
         return result;
     }
     [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)]
-    internal static unsafe bool rld(StreamXMLStoreIndexSerialiser* self, sbyte* FolderPath)
+    internal static unsafe bool BackupExists(StreamXMLStoreIndexSerialiser* self, sbyte* FolderPath)
     {
         bool result = IndexXMLBackupExists(FolderPath);
         return result;
     }
-    internal static unsafe void rle(StreamXMLStoreIndexSerialiser* self, sbyte* FolderPath)
+    internal static unsafe void DeleteBackupSerialisation(StreamXMLStoreIndexSerialiser* self, sbyte* FolderPath)
     {
         IndexXMLDeleteBackupSerialisation(FolderPath);
     }
@@ -401,7 +401,7 @@ internal partial class Module1
         av* result = rne(self, *(long*)cp);
         return result;
     }
-    internal static unsafe void rma(av* self)
+    internal static unsafe void Destruct(av* self)
     {
         rnf(self);
     }
@@ -410,7 +410,7 @@ internal partial class Module1
         MSXML2.IXMLDOMAttribute* result = *(MSXML2.IXMLDOMAttribute**)self;
         return result;
     }
-    internal static unsafe MSXML2.IXMLDOMAttribute* rmc(av* self)
+    internal static unsafe MSXML2.IXMLDOMAttribute* Dereference(av* self)
     {
         // Accessing an empty wrapper raises E_POINTER instead of returning null. rmb returns the
         // raw pointer without this check.
@@ -428,25 +428,25 @@ internal partial class Module1
     }
     internal static unsafe std.bb.iterator* rmh(std.bb* self, std.bb.iterator* retval)
     {
-        ppd(retval, *(long*)rnj(self), self);
+        Construct(retval, *(long*)rnj(self), self);
         std.bb.iterator* result = retval;
         return result;
     }
-    internal static unsafe std.ba.iterator* ppa(std.ba.iterator* self)
+    internal static unsafe std.ba.iterator* DefaultConstruct(std.ba.iterator* self)
     {
-        prb((std.ba.const_iterator*)self);
+        DefaultConstruct((std.ba.const_iterator*)self);
         return self;
     }
-    internal static unsafe _WIN32_FIND_DATAA* rmt(std.qn.qp* self)
+    internal static unsafe _WIN32_FIND_DATAA* Dereference(std.qn.qp* self)
     {
         _WIN32_FIND_DATAA* result = rnz((std.qn.qo*)self);
         return result;
     }
     [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)]
-    internal static unsafe bool rmv(std.qn.qo* self, std.qn.qo* _Right)
+    internal static unsafe bool NotEqual(std.qn.qo* self, std.qn.qo* _Right)
     {
         int isDifferent;
-        if (!roa(self, _Right))
+        if (!Equal(self, _Right))
         {
             isDifferent = 1;
         }
@@ -457,17 +457,17 @@ internal partial class Module1
         bool result = isDifferent != 0;
         return result;
     }
-    internal static unsafe void rmz(std.qr* self)
+    internal static unsafe void Destruct(std.qr* self)
     {
-        rna((std.qs*)self);
+        Destruct((std.qs*)self);
     }
-    internal static unsafe void rna(std.qs* self)
+    internal static unsafe void Destruct(std.qs* self)
     {
-        rnb((std.qt*)self);
+        Destruct((std.qt*)self);
     }
-    internal static unsafe void rnb(std.qt* self)
+    internal static unsafe void Destruct(std.qt* self)
     {
-        rnw((std.qu*)self);
+        Destruct((std.qu*)self);
     }
     [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)]
     internal static unsafe bool rnc(aq* self, int @null)
@@ -520,21 +520,21 @@ internal partial class Module1
         std.bj* result = retval;
         return result;
     }
-    internal static unsafe std.qt._Node** rns(std.qt._Node* _Pnode)
+    internal static unsafe std.qt._Node** NextNodeRef(std.qt._Node* _Pnode)
     {
         std.qt._Node** result = (std.qt._Node**)_Pnode;
         return result;
     }
-    internal static unsafe std.qq* rnx(std.qq* self)
+    internal static unsafe std.qq* DefaultConstruct(std.qq* self)
     {
         return self;
     }
     [System.Runtime.CompilerServices.SpecialName]
-    internal static unsafe std.qq* rnx(std.qq* self, std.qq* other)
+    internal static unsafe std.qq* CopyConstruct(std.qq* self, std.qq* other)
     {
         return self;
     }
-    internal static unsafe std.qn.qp* rny(std.qn.qp* self, std.qt._Node* _Pnode, std.qn* _Plist)
+    internal static unsafe std.qn.qp* Construct(std.qn.qp* self, std.qt._Node* _Pnode, std.qn* _Plist)
     {
         rov((std.qn.qo*)self, _Pnode, _Plist);
         return self;
@@ -550,11 +550,11 @@ internal partial class Module1
         roy((std.ql*)self, _Ptr, _Pvector);
         return self;
     }
-    internal static unsafe void roe(std.bf* self, IndexItemPropertyContainer** _Ptr, ulong __unnamed001)
+    internal static unsafe void Deallocate(std.bf* self, IndexItemPropertyContainer** _Ptr, ulong __unnamed001)
     {
         delete((void*)_Ptr);
     }
-    internal static unsafe IndexItemPropertyContainer** rof(std.bf* self, ulong _Count)
+    internal static unsafe IndexItemPropertyContainer** Allocate(std.bf* self, ulong _Count)
     {
         IndexItemPropertyContainer** result = rpm(_Count, 0L);
         return result;
@@ -565,22 +565,22 @@ internal partial class Module1
         std.bb.const_iterator* result = self;
         return result;
     }
-    internal static unsafe void ror(std.qv* self, std.qt._Node* _Ptr, ulong __unnamed001)
+    internal static unsafe void Deallocate(std.qv* self, std.qt._Node* _Ptr, ulong __unnamed001)
     {
         delete((void*)_Ptr);
     }
-    internal static unsafe std.qt._Node* ros(std.qv* self, ulong _Count)
+    internal static unsafe std.qt._Node* Allocate(std.qv* self, ulong _Count)
     {
         std.qt._Node* result = rpq(_Count, 0L);
         return result;
     }
-    internal static unsafe void rot(std.qw* self, std.qt._Node** _Ptr, std.qt._Node** _Val)
+    internal static unsafe void ConstructNodePointer(std.qw* self, std.qt._Node** _Ptr, std.qt._Node** _Val)
     {
-        rpr(_Ptr, _Val);
+        ConstructNodePointer(_Ptr, _Val);
     }
-    internal static unsafe void rou(std.qw* self, std.qt._Node** _Ptr)
+    internal static unsafe void DestroyNodePointer(std.qw* self, std.qt._Node** _Ptr)
     {
-        rps(_Ptr);
+        DestroyNodePointer(_Ptr);
     }
     internal static unsafe std.qm* rox(std.qm* self, long _Off)
     {
@@ -588,46 +588,46 @@ internal partial class Module1
         std.qm* result = self;
         return result;
     }
-    internal static unsafe std.qx* roz(std.qx* self)
+    internal static unsafe std.qx* DefaultConstruct(std.qx* self)
     {
-        rpb((std.qz*)self);
+        DefaultConstruct((std.qz*)self);
         return self;
     }
-    internal static unsafe std.qy* rpa(std.qy* self)
+    internal static unsafe std.qy* DefaultConstruct(std.qy* self)
     {
-        rpc((std.ra*)self);
+        DefaultConstruct((std.ra*)self);
         return self;
     }
-    internal static unsafe std.qz* rpb(std.qz* self)
+    internal static unsafe std.qz* DefaultConstruct(std.qz* self)
     {
-        pgd((std._Iterator_base_aux*)self);
+        DefaultConstruct((std._Iterator_base_aux*)self);
         return self;
     }
-    internal static unsafe std.ra* rpc(std.ra* self)
+    internal static unsafe std.ra* DefaultConstruct(std.ra* self)
     {
-        pgd((std._Iterator_base_aux*)self);
+        DefaultConstruct((std._Iterator_base_aux*)self);
         return self;
     }
-    internal static unsafe void rpf(std.qv* self, std.qt._Node* _Ptr)
+    internal static unsafe void DestroyNode(std.qv* self, std.qt._Node* _Ptr)
     {
-        rpu(_Ptr);
+        DestroyNode(_Ptr);
     }
-    internal static unsafe std.bo._Node* rph(std.bo._Node* _Pnode)
+    internal static unsafe std.bo._Node* TreeMin(std.bo._Node* _Pnode)
     {
-        // Walks to the first node whose flag read through prz is nonzero, using the link from pqx
+        // Walks to the first node whose flag read through NilFlag is nonzero, using the link from NextNodeRef
         // at each step. The loop ends only if such a node is reached.
-        while (*prz(*(long*)pqx(_Pnode)) == 0)
+        while (*NilFlag(*(long*)LeftNodeRef(_Pnode)) == 0)
         {
-            _Pnode = *(std.bo._Node**)pqx(_Pnode);
+            _Pnode = *(std.bo._Node**)LeftNodeRef(_Pnode);
         }
         std.bo._Node* result = _Pnode;
         return result;
     }
-    internal static unsafe std.qw* rpp(std.qw* self, std.qq* other)
+    internal static unsafe std.qw* CopyConstruct(std.qw* self, std.qq* other)
     {
         return self;
     }
-    internal static unsafe void rpr(std.qt._Node** _Ptr, std.qt._Node** _Val)
+    internal static unsafe void ConstructNodePointer(std.qt._Node** _Ptr, std.qt._Node** _Val)
     {
         std.qt._Node** slot;
         void* place = (void*)_Ptr;
@@ -638,17 +638,17 @@ internal partial class Module1
             *(long*)slot = *(long*)_Val;
         }
     }
-    internal static unsafe void rps(std.qt._Node** _Ptr)
+    internal static unsafe void DestroyNodePointer(std.qt._Node** _Ptr)
     {
     }
-    internal static unsafe std.qv* rpt(std.qv* self, std.qq* other)
+    internal static unsafe std.qv* CopyConstruct(std.qv* self, std.qq* other)
     {
         return self;
     }
-    internal static unsafe void rpu(std.qt._Node* _Ptr)
+    internal static unsafe void DestroyNode(std.qt._Node* _Ptr)
     {
     }
-    internal static unsafe std.bs* rpv(std.bs* self, std.qq* other)
+    internal static unsafe std.bs* CopyConstruct(std.bs* self, std.qq* other)
     {
         return self;
     }
@@ -769,10 +769,10 @@ internal partial class Module1
         return result;
     }
     [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)]
-    internal static unsafe bool rqo(std.ld* self, std.ld* _Right)
+    internal static unsafe bool NotEqual(std.ld* self, std.ld* _Right)
     {
         int isDifferent;
-        if (!rqq(self, _Right))
+        if (!Equal(self, _Right))
         {
             isDifferent = 1;
         }
@@ -1078,14 +1078,14 @@ internal partial class Module1
             sbc(rsk((rg*)self), (System.Exception)null);
         }
     }
-    internal static unsafe b.LanguageSupport* rsf(b.LanguageSupport* self)
+    internal static unsafe b.LanguageSupport* DefaultConstruct(b.LanguageSupport* self)
     {
         rsh((rg*)self);
         return self;
     }
-    internal static unsafe void rsg(b.LanguageSupport* self)
+    internal static unsafe void Destruct(b.LanguageSupport* self)
     {
-        rsi((rg*)self);
+        Destruct((rg*)self);
     }
     [System.Diagnostics.DebuggerStepThrough]
     internal static unsafe rg* rsh(rg* self)

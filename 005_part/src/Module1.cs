@@ -7,7 +7,7 @@ internal partial class Module1
 	/// Converts a failing HRESULT into a thrown COM error. Any negative value counts as failure,
 	/// while zero and positive success codes such as S_FALSE return quietly.
 	/// </summary>
-	internal unsafe static void pfi(int hr)
+	internal unsafe static void CheckError(int hr)
 	{
 		if (hr < 0)
 		{
@@ -17,24 +17,24 @@ internal partial class Module1
 
 	/// <summary>
 	/// Copy construction of a _bstr_t shares the source's reference-counted data block instead of
-	/// duplicating the string. The count is raised once through pfk so both wrappers own a
+	/// duplicating the string. The count is raised once through AddRef so both wrappers own a
 	/// reference.
 	/// </summary>
 	[SpecialName]
-	internal unsafe static _bstr_t* pfj(_bstr_t* t, _bstr_t* s)
+	internal unsafe static _bstr_t* CopyConstruct(_bstr_t* t, _bstr_t* s)
 	{
 		*(long*)t = *(long*)s;
-		pfk(t);
+		AddRef(t);
 		return t;
 	}
 
-	internal unsafe static void pfk(_bstr_t* s)
+	internal unsafe static void AddRef(_bstr_t* s)
 	{
 		// A null data pointer stands for an empty _bstr_t, so there is nothing to add a reference
 		// to.
 		if (*(long*)s != 0L)
 		{
-			pfl(*(_bstr_t.Data_t**)s);
+			AddRef(*(_bstr_t.Data_t**)s);
 		}
 	}
 
@@ -42,19 +42,19 @@ internal partial class Module1
 	/// Tears down the underlying Win32 critical section and always reports success. The section
 	/// must not be entered or used after this returns.
 	/// </summary>
-	internal unsafe static int pfo(ATL.CComCriticalSection* s)
+	internal unsafe static int Term(ATL.CComCriticalSection* s)
 	{
 		DeleteCriticalSection((_RTL_CRITICAL_SECTION*)s);
 		return 0;
 	}
 
-	internal unsafe static ATL.CAtlReleaseManagedClassFactories* pfq(ATL.CAtlReleaseManagedClassFactories* s)
+	internal unsafe static ATL.CAtlReleaseManagedClassFactories* DefaultConstruct(ATL.CAtlReleaseManagedClassFactories* s)
 	{
 		return s;
 	}
 
 	[SpecialName]
-	internal unsafe static std.bf* pfy(std.bf* s, std.bf* t)
+	internal unsafe static std.bf* CopyConstruct(std.bf* s, std.bf* t)
 	{
 		return s;
 	}
@@ -77,14 +77,14 @@ internal partial class Module1
 	/// Stores the owning container pointer in the first slot of the auxiliary object. pki reads it
 	/// back from the same slot.
 	/// </summary>
-	internal unsafe static std._Aux_cont* pga(std._Aux_cont* s, std._Container_base_aux* _Pcont)
+	internal unsafe static std._Aux_cont* Construct(std._Aux_cont* s, std._Container_base_aux* _Pcont)
 	{
 		*(long*)s = (long)_Pcont;
 		std._Aux_cont* result = s;
 		return result;
 	}
 
-	internal unsafe static std._Container_base_aux* pgb(std._Container_base_aux* s)
+	internal unsafe static std._Container_base_aux* DefaultConstruct(std._Container_base_aux* s)
 	{
 		return s;
 	}
@@ -97,7 +97,7 @@ internal partial class Module1
 	/// Starts an iterator out unbound by clearing its first slot. pgg treats that zero as "no
 	/// container".
 	/// </summary>
-	internal unsafe static std._Iterator_base_aux* pgd(std._Iterator_base_aux* s)
+	internal unsafe static std._Iterator_base_aux* DefaultConstruct(std._Iterator_base_aux* s)
 	{
 		*(long*)s = 0L;
 		std._Iterator_base_aux* result = s;
@@ -113,7 +113,7 @@ internal partial class Module1
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
-	internal unsafe static bool pgf(std._Iterator_base_aux* s, std._Iterator_base_aux* _Other)
+	internal unsafe static bool Equal(std._Iterator_base_aux* s, std._Iterator_base_aux* _Other)
 	{
 		int num;
 		// Two iterators compare equal only when they hold the same container pointer. Their
@@ -146,9 +146,9 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static void pgq(std.dq* s)
+	internal unsafe static void Destruct(std.dq* s)
 	{
-		pgw((std.dp*)s);
+		Destruct((std.dp*)s);
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
@@ -169,11 +169,11 @@ internal partial class Module1
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
-	internal unsafe static bool phb(std.dp.const_iterator* s, std.dp.const_iterator* _Right)
+	internal unsafe static bool NotEqual(std.dp.const_iterator* s, std.dp.const_iterator* _Right)
 	{
 		int num;
-		// Inequality is defined as the negation of phz, so the two can never disagree.
-		if (!phz(s, _Right))
+		// Inequality is defined as the negation of Equal, so the two can never disagree.
+		if (!Equal(s, _Right))
 		{
 			num = 1;
 		}
@@ -185,46 +185,46 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static void phc(std.ds* s)
+	internal unsafe static void Destruct(std.ds* s)
 	{
-		phd((std.dt*)s);
+		Destruct((std.dt*)s);
 	}
 
-	internal unsafe static void phd(std.dt* s)
+	internal unsafe static void Destruct(std.dt* s)
 	{
-		phf((std.du*)s);
+		Destruct((std.du*)s);
 	}
 
-	internal unsafe static void phf(std.du* s)
+	internal unsafe static void Destruct(std.du* s)
 	{
-		phg((std.dv*)s);
+		Destruct((std.dv*)s);
 	}
 
-	internal unsafe static void phg(std.dv* s)
+	internal unsafe static void Destruct(std.dv* s)
 	{
-		phv((std.dx*)s);
+		Destruct((std.dx*)s);
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
-	internal unsafe static bool phh(std.bj* s, std.aj* _Left, std.aj* _Right)
+	internal unsafe static bool Less(std.bj* s, std.aj* _Left, std.aj* _Right)
 	{
 		// Ordering is delegated entirely to rud. The comparator object s is not used.
 		bool result = rud(_Left, _Right);
 		return result;
 	}
 
-	internal unsafe static std.dw* phi(std.dw* s)
+	internal unsafe static std.dw* DefaultConstruct(std.dw* s)
 	{
 		return s;
 	}
 
-	internal unsafe static std.aj* phk(std.du._Node* _Pnode)
+	internal unsafe static std.aj* NodeKey(std.du._Node* _Pnode)
 	{
-		std.aj* result = phu(pih(_Pnode));
+		std.aj* result = AddressOf(pih(_Pnode));
 		return result;
 	}
 
-	internal unsafe static std.du._Node** phl(std.du._Node* _Pnode)
+	internal unsafe static std.du._Node** LeftNodeRef(std.du._Node* _Pnode)
 	{
 		std.du._Node** result = (std.du._Node**)_Pnode;
 		return result;
@@ -234,7 +234,7 @@ internal partial class Module1
 	{
 		// Wraps the node stored in the container's head slot as an iterator bound to this
 		// container.
-		phx(t, *(std.du._Node**)pim(s), s);
+		Construct(t, *(std.du._Node**)pim(s), s);
 		std.dp.iterator* result = t;
 		return result;
 	}
@@ -243,18 +243,18 @@ internal partial class Module1
 	{
 		// Iterator to the node that pil chooses for the key. Whether that is a match or an
 		// insertion point depends on pil.
-		phx(t, pil(s, _Keyval), s);
+		Construct(t, pil(s, _Keyval), s);
 		std.dp.iterator* result = t;
 		return result;
 	}
 
-	internal unsafe static std.aj* phu(std.aj* _Val)
+	internal unsafe static std.aj* AddressOf(std.aj* _Val)
 	{
 		std.aj* result = _Val;
 		return result;
 	}
 
-	internal unsafe static std.dp.iterator* phx(std.dp.iterator* s, std.du._Node* _Pnode, std.dp* _Plist)
+	internal unsafe static std.dp.iterator* Construct(std.dp.iterator* s, std.du._Node* _Pnode, std.dp* _Plist)
 	{
 		piu((std.dp.const_iterator*)s, _Pnode, _Plist);
 		return s;
@@ -267,25 +267,25 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static void pie(std.bs* s, std._Aux_cont* _Ptr, ulong __unnamed001)
+	internal unsafe static void Deallocate(std.bs* s, std._Aux_cont* _Ptr, ulong __unnamed001)
 	{
 		delete((void*)_Ptr);
 	}
 
 	[SpecialName]
-	internal unsafe static std.dw* phi(std.dw* s, std.dw* t)
+	internal unsafe static std.dw* CopyConstruct(std.dw* s, std.dw* t)
 	{
 		return s;
 	}
 
-	internal unsafe static void pis(std.dy* s, std.du._Node* _Ptr, ulong __unnamed001)
+	internal unsafe static void Deallocate(std.dy* s, std.du._Node* _Ptr, ulong __unnamed001)
 	{
 		delete((void*)_Ptr);
 	}
 
-	internal unsafe static void pit(std.dz* s, std.du._Node** _Ptr)
+	internal unsafe static void DestroyNodePointer(std.dz* s, std.du._Node** _Ptr)
 	{
-		pjt(_Ptr);
+		DestroyNodePointer(_Ptr);
 	}
 
 	internal unsafe static std.dp.const_iterator* piv(std.dp.const_iterator* s)
@@ -295,19 +295,19 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std.ea* piy(std.ea* s)
+	internal unsafe static std.ea* DefaultConstruct(std.ea* s)
 	{
-		piz((std.eb*)s);
+		DefaultConstruct((std.eb*)s);
 		return s;
 	}
 
-	internal unsafe static std.eb* piz(std.eb* s)
+	internal unsafe static std.eb* DefaultConstruct(std.eb* s)
 	{
-		pgd((std._Iterator_base_aux*)s);
+		DefaultConstruct((std._Iterator_base_aux*)s);
 		return s;
 	}
 
-	internal unsafe static ulong pja(std.dw* s)
+	internal unsafe static ulong MaxSize(std.dw* s)
 	{
 		// Largest element count the allocator will accept, kept in 64-bit arithmetic. The guard
 		// turns a zero limit into 1, so callers can always divide by the result.
@@ -316,44 +316,44 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std.du._Node* pje(std.dy* s, ulong _Count)
+	internal unsafe static std.du._Node* Allocate(std.dy* s, ulong _Count)
 	{
 		std.du._Node* result = pjw(_Count, null);
 		return result;
 	}
 
-	internal unsafe static std.du._Node* pjj(std.du._Node* _Pnode)
+	internal unsafe static std.du._Node* TreeMax(std.du._Node* _Pnode)
 	{
-		// Follows the link returned by phm until the next node carries a nonzero flag from phj.
+		// Follows the link returned by RightNodeRef until the next node carries a nonzero flag from NilFlag.
 		// The walk stops on the last node before that flag. It assumes the chain ends at such a
 		// flagged node, or the loop would not end.
-		while (*phj(*(std.du._Node**)phm(_Pnode)) == 0L)
+		while (*NilFlag(*(std.du._Node**)RightNodeRef(_Pnode)) == 0L)
 		{
-			_Pnode = *(std.du._Node**)phm(_Pnode);
+			_Pnode = *(std.du._Node**)RightNodeRef(_Pnode);
 		}
 		std.du._Node* result = _Pnode;
 		return result;
 	}
 
-	internal unsafe static std.du._Node* pjk(std.du._Node* _Pnode)
+	internal unsafe static std.du._Node* TreeMin(std.du._Node* _Pnode)
 	{
-		// Same walk as pjj but along the link from phl, the node's first field.
-		while (*phj(*(std.du._Node**)phl(_Pnode)) == 0L)
+		// Same walk as TreeMax but along the link from NextNodeRef, the node's first field.
+		while (*NilFlag(*(std.du._Node**)LeftNodeRef(_Pnode)) == 0L)
 		{
-			_Pnode = *(std.du._Node**)phl(_Pnode);
+			_Pnode = *(std.du._Node**)LeftNodeRef(_Pnode);
 		}
 		std.du._Node* result = _Pnode;
 		return result;
 	}
 
-	internal unsafe static void pjm(std.dy* s, std.du._Node* _Ptr)
+	internal unsafe static void DestroyNode(std.dy* s, std.du._Node* _Ptr)
 	{
-		pjy(_Ptr);
+		DestroyNode(_Ptr);
 	}
 
-	internal unsafe static void pjn(std.dz* s, std.du._Node** _Ptr, std.du._Node** _Val)
+	internal unsafe static void ConstructNodePointer(std.dz* s, std.du._Node** _Ptr, std.du._Node** _Val)
 	{
-		pjz(_Ptr, _Val);
+		ConstructNodePointer(_Ptr, _Val);
 	}
 
 	internal unsafe static std.dp.const_iterator* pjf(std.dp.const_iterator* s)
@@ -363,13 +363,13 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std._Aux_cont* pjo(std.bs* s, ulong _Count)
+	internal unsafe static std._Aux_cont* Allocate(std.bs* s, ulong _Count)
 	{
 		std._Aux_cont* result = pka(_Count, null);
 		return result;
 	}
 
-	internal unsafe static void pjt(std.du._Node** _Ptr)
+	internal unsafe static void DestroyNodePointer(std.du._Node** _Ptr)
 	{
 	}
 
@@ -377,7 +377,7 @@ internal partial class Module1
 	/// Swaps two bytes in place. Equal addresses are skipped, which also makes swapping a byte with
 	/// itself a no-op.
 	/// </summary>
-	internal unsafe static void pju(sbyte* _Left, sbyte* _Right)
+	internal unsafe static void Swap(sbyte* _Left, sbyte* _Right)
 	{
 		if (_Left != _Right)
 		{
@@ -387,24 +387,24 @@ internal partial class Module1
 		}
 	}
 
-	internal unsafe static std.dz* pjv(std.dz* s, std.dw* t)
+	internal unsafe static std.dz* CopyConstruct(std.dz* s, std.dw* t)
 	{
 		return s;
 	}
 
-	internal unsafe static std.dy* pjx(std.dy* s, std.dw* t)
+	internal unsafe static std.dy* CopyConstruct(std.dy* s, std.dw* t)
 	{
 		return s;
 	}
 
-	internal unsafe static void pjy(std.du._Node* _Ptr)
+	internal unsafe static void DestroyNode(std.du._Node* _Ptr)
 	{
 		// Flag 0 runs the node's destructor without freeing its memory. The storage stays with the
 		// allocator.
-		pkc(_Ptr, 0u);
+		DeletingDestruct(_Ptr, 0u);
 	}
 
-	internal unsafe static void pjz(std.du._Node** _Ptr, std.du._Node** _Val)
+	internal unsafe static void ConstructNodePointer(std.du._Node** _Ptr, std.du._Node** _Val)
 	{
 		// Constructs the pointer value in caller-owned storage through placement new. Only the
 		// 8-byte pointer is copied, and the pointed-to node is not retained.
@@ -422,14 +422,14 @@ internal partial class Module1
 		}
 	}
 
-	internal unsafe static std.bs* pkb(std.bs* s, std.dw* t)
+	internal unsafe static std.bs* CopyConstruct(std.bs* s, std.dw* t)
 	{
 		return s;
 	}
 
-	internal unsafe static void* pkc(std.du._Node* s, uint t)
+	internal unsafe static void* DeletingDestruct(std.du._Node* s, uint t)
 	{
-		pkd(s);
+		Destruct(s);
 		// Bit 0 of the flag decides whether the storage is also freed. Without it only destruction
 		// happens.
 		if ((t & 1) != 0)
@@ -480,7 +480,7 @@ internal partial class Module1
 		return 1;
 	}
 
-	internal unsafe static int pke(a.di* _Dest, sbyte* _Source)
+	internal unsafe static int CopyToBuffer(a.di* _Dest, sbyte* _Source)
 	{
 		// The destination is treated as 2048 bytes. A longer source makes strcpy_s return an error
 		// instead of overrunning.
@@ -488,7 +488,7 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static int pkf(a.cb* _Dest, sbyte* _Source)
+	internal unsafe static int CopyToBuffer(a.cb* _Dest, sbyte* _Source)
 	{
 		// Same copy into a 1024-byte destination, with the same error when the source plus
 		// terminator does not fit.
@@ -592,9 +592,9 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static void pkn(_bstr_t* s)
+	internal unsafe static void Destruct(_bstr_t* s)
 	{
-		pkq(s);
+		Free(s);
 	}
 
 	internal unsafe static char* pko(_bstr_t* s)
@@ -604,13 +604,13 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static void pkq(_bstr_t* s)
+	internal unsafe static void Free(_bstr_t* s)
 	{
 		// Releases the shared data block and clears the slot, so a repeated call does nothing and
 		// the wrapper reads as empty.
 		if (*(long*)s != 0L)
 		{
-			pks(*(_bstr_t.Data_t**)s);
+			Release(*(_bstr_t.Data_t**)s);
 			*(long*)s = 0L;
 		}
 	}
@@ -627,15 +627,15 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static void pkw(_bstr_t.Data_t* s)
+	internal unsafe static void Destruct(_bstr_t.Data_t* s)
 	{
 		pkx(s);
 	}
 
-	internal unsafe static void* pky(_bstr_t.Data_t* s, uint t)
+	internal unsafe static void* DeletingDestruct(_bstr_t.Data_t* s, uint t)
 	{
-		pkw(s);
-		// Bit 0 frees the storage after destruction, the same convention as pkc.
+		Destruct(s);
+		// Bit 0 frees the storage after destruction, the same convention as DeletingDestruct.
 		if ((t & 1) != 0)
 		{
 			delete((void*)s);
@@ -644,7 +644,7 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static void plg(IndexItem* s)
+	internal unsafe static void Destruct(IndexItem* s)
 	{
 		rvi(s);
 	}
@@ -657,9 +657,9 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static void plt(std.fq* s)
+	internal unsafe static void Destruct(std.fq* s)
 	{
-		pnj((std.ev*)s);
+		Destruct((std.ev*)s);
 	}
 
 	/// <summary>
@@ -716,12 +716,12 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static void ply(IXMLDOMNodePtr* s)
+	internal unsafe static void Destruct(IXMLDOMNodePtr* s)
 	{
 		poc(s);
 	}
 
-	internal unsafe static MSXML2.IXMLDOMNode* plz(IXMLDOMNodePtr* s)
+	internal unsafe static MSXML2.IXMLDOMNode* Dereference(IXMLDOMNodePtr* s)
 	{
 		// Dereferencing an empty smart pointer raises E_POINTER rather than returning null.
 		if (*(long*)s == 0L)
@@ -767,12 +767,12 @@ internal partial class Module1
 		return s;
 	}
 
-	internal unsafe static void pmc(IXMLDOMNodeListPtr* s)
+	internal unsafe static void Destruct(IXMLDOMNodeListPtr* s)
 	{
 		poe(s);
 	}
 
-	internal unsafe static MSXML2.IXMLDOMNodeList* pmd(IXMLDOMNodeListPtr* s)
+	internal unsafe static MSXML2.IXMLDOMNodeList* Dereference(IXMLDOMNodeListPtr* s)
 	{
 		// Dereferencing an empty node list raises E_POINTER rather than returning null.
 		if (*(long*)s == 0L)
@@ -809,12 +809,12 @@ internal partial class Module1
 		return s;
 	}
 
-	internal unsafe static void pmg(IXMLDOMNamedNodeMapPtr* s)
+	internal unsafe static void Destruct(IXMLDOMNamedNodeMapPtr* s)
 	{
 		pog(s);
 	}
 
-	internal unsafe static MSXML2.IXMLDOMNamedNodeMap* pmh(IXMLDOMNamedNodeMapPtr* s)
+	internal unsafe static MSXML2.IXMLDOMNamedNodeMap* Dereference(IXMLDOMNamedNodeMapPtr* s)
 	{
 		// Dereferencing an empty named node map raises E_POINTER rather than returning null.
 		if (*(long*)s == 0L)
@@ -854,12 +854,12 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static void pmk(IXMLDOMDocumentPtr* s)
+	internal unsafe static void Destruct(IXMLDOMDocumentPtr* s)
 	{
 		poj(s);
 	}
 
-	internal unsafe static MSXML2.IXMLDOMDocument* pml(IXMLDOMDocumentPtr* s)
+	internal unsafe static MSXML2.IXMLDOMDocument* Dereference(IXMLDOMDocumentPtr* s)
 	{
 		// Dereferencing an empty document raises E_POINTER rather than returning null.
 		if (*(long*)s == 0L)
@@ -870,23 +870,23 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std.ac.ae* pmt(std.ac.ae* s)
+	internal unsafe static std.ac.ae* DefaultConstruct(std.ac.ae* s)
 	{
-		pov((std.ac.ad*)s);
+		DefaultConstruct((std.ac.ad*)s);
 		return s;
 	}
 
-	internal unsafe static IndexItemPropertyContainer** pmu(std.ac.ae* s)
+	internal unsafe static IndexItemPropertyContainer** Dereference(std.ac.ae* s)
 	{
 		IndexItemPropertyContainer** result = pmw((std.ac.ad*)s);
 		return result;
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
-	internal unsafe static bool pmy(std.ac.ad* s, std.ac.ad* _Right)
+	internal unsafe static bool NotEqual(std.ac.ad* s, std.ac.ad* _Right)
 	{
 		int num;
-		if (!pow(s, _Right))
+		if (!Equal(s, _Right))
 		{
 			num = 1;
 		}
@@ -900,7 +900,7 @@ internal partial class Module1
 
 	internal unsafe static std.ba.iterator* pmz(std.ba* s, std.ba.iterator* t)
 	{
-		ppa(t, *(std.bm._Node**)pox(s), s);
+		Construct(t, *(std.bm._Node**)pox(s), s);
 		std.ba.iterator* result = t;
 		return result;
 	}
@@ -912,10 +912,10 @@ internal partial class Module1
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
-	internal unsafe static bool pnf(std.ba.const_iterator* s, std.ba.const_iterator* _Right)
+	internal unsafe static bool NotEqual(std.ba.const_iterator* s, std.ba.const_iterator* _Right)
 	{
 		int num;
-		if (!ppc(s, _Right))
+		if (!Equal(s, _Right))
 		{
 			num = 1;
 		}
@@ -934,10 +934,10 @@ internal partial class Module1
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
-	internal unsafe static bool pnh(std.bb.const_iterator* s, std.bb.const_iterator* _Right)
+	internal unsafe static bool NotEqual(std.bb.const_iterator* s, std.bb.const_iterator* _Right)
 	{
 		int num;
-		if (!ppf(s, _Right))
+		if (!Equal(s, _Right))
 		{
 			num = 1;
 		}
@@ -951,14 +951,14 @@ internal partial class Module1
 
 	internal unsafe static std.ev.iterator* pnk(std.ev* s, std.ev.iterator* t)
 	{
-		pnp(t, *(std.fy._Node**)ppr(s), s);
+		Construct(t, *(std.fy._Node**)ppr(s), s);
 		std.ev.iterator* result = t;
 		return result;
 	}
 
-	internal unsafe static std.ev.iterator* pnp(std.ev.iterator* s)
+	internal unsafe static std.ev.iterator* DefaultConstruct(std.ev.iterator* s)
 	{
-		pqg((std.ev.const_iterator*)s);
+		DefaultConstruct((std.ev.const_iterator*)s);
 		return s;
 	}
 
@@ -969,10 +969,10 @@ internal partial class Module1
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
-	internal unsafe static bool pns(std.ev.const_iterator* s, std.ev.const_iterator* _Right)
+	internal unsafe static bool NotEqual(std.ev.const_iterator* s, std.ev.const_iterator* _Right)
 	{
 		int num;
-		if (!pqi(s, _Right))
+		if (!Equal(s, _Right))
 		{
 			num = 1;
 		}
@@ -984,65 +984,65 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static void pnu(std.bg* s)
+	internal unsafe static void Destruct(std.bg* s)
 	{
-		pnw((std.bh*)s);
+		Destruct((std.bh*)s);
 	}
 
-	internal unsafe static void pnv(std.fv* s)
+	internal unsafe static void Destruct(std.fv* s)
 	{
-		pnx((std.fw*)s);
+		Destruct((std.fw*)s);
 	}
 
-	internal unsafe static void pnw(std.bh* s)
+	internal unsafe static void Destruct(std.bh* s)
 	{
-		pny((std.bi*)s);
+		Destruct((std.bi*)s);
 	}
 
-	internal unsafe static void pnx(std.fw* s)
+	internal unsafe static void Destruct(std.fw* s)
 	{
-		pnz((std.fy*)s);
+		Destruct((std.fy*)s);
 	}
 
-	internal unsafe static void pny(std.bi* s)
+	internal unsafe static void Destruct(std.bi* s)
 	{
-		pos((std.bk*)s);
+		Destruct((std.bk*)s);
 	}
 
-	internal unsafe static void pnz(std.fy* s)
+	internal unsafe static void Destruct(std.fy* s)
 	{
-		poa((std.fz*)s);
+		Destruct((std.fz*)s);
 	}
 
-	internal unsafe static void poa(std.fz* s)
+	internal unsafe static void Destruct(std.fz* s)
 	{
-		pqa((std.gc*)s);
+		Destruct((std.gc*)s);
 	}
 
-	internal unsafe static std.bi._Node** pol(std.bi._Node* _Pnode)
+	internal unsafe static std.bi._Node** NextNodeRef(std.bi._Node* _Pnode)
 	{
 		std.bi._Node** result = (std.bi._Node**)_Pnode;
 		return result;
 	}
 
-	internal unsafe static std.bf* pfy(std.bf* s)
+	internal unsafe static std.bf* DefaultConstruct(std.bf* s)
 	{
 		return s;
 	}
 
-	internal unsafe static void pot(std.bl* s, std.bi._Node* _Ptr, ulong __unnamed001)
+	internal unsafe static void Deallocate(std.bl* s, std.bi._Node* _Ptr, ulong __unnamed001)
 	{
 		delete((void*)_Ptr);
 	}
 
-	internal unsafe static void pou(std.bl* s, std.bi._Node* _Ptr)
+	internal unsafe static void DestroyNode(std.bl* s, std.bi._Node* _Ptr)
 	{
-		psz(_Ptr);
+		DestroyNode(_Ptr);
 	}
 
-	internal unsafe static std.ac.ae* pmt(std.ac.ae* s, std.bi._Node* _Pnode, std.ac* _Plist)
+	internal unsafe static std.ac.ae* Construct(std.ac.ae* s, std.bi._Node* _Pnode, std.ac* _Plist)
 	{
-		pov((std.ac.ad*)s, _Pnode, _Plist);
+		DefaultConstruct((std.ac.ad*)s, _Pnode, _Plist);
 		return s;
 	}
 
@@ -1053,22 +1053,22 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std.aj* poy(std.bo._Node* _Pnode)
+	internal unsafe static std.aj* NodeKey(std.bo._Node* _Pnode)
 	{
-		std.aj* result = pra(pqy(_Pnode));
+		std.aj* result = AddressOf(pqy(_Pnode));
 		return result;
 	}
 
 	internal unsafe static std.bb.iterator* poz(std.bb* s, std.bb.iterator* t, std.aj* _Keyval)
 	{
-		ppd(t, pqz(s, _Keyval), s);
+		Construct(t, pqz(s, _Keyval), s);
 		std.bb.iterator* result = t;
 		return result;
 	}
 
-	internal unsafe static std.ba.iterator* ppa(std.ba.iterator* s, std.bm._Node* _Pnode, std.ba* _Plist)
+	internal unsafe static std.ba.iterator* Construct(std.ba.iterator* s, std.bm._Node* _Pnode, std.ba* _Plist)
 	{
-		prb((std.ba.const_iterator*)s, _Pnode, _Plist);
+		DefaultConstruct((std.ba.const_iterator*)s, _Pnode, _Plist);
 		return s;
 	}
 
@@ -1085,7 +1085,7 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std.bb.iterator* ppd(std.bb.iterator* s, std.bo._Node* _Pnode, std.bb* _Plist)
+	internal unsafe static std.bb.iterator* Construct(std.bb.iterator* s, std.bo._Node* _Pnode, std.bb* _Plist)
 	{
 		pre((std.bb.const_iterator*)s, _Pnode, _Plist);
 		return s;
@@ -1097,13 +1097,13 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std.aj* ppj(std.fy._Node* _Pnode)
+	internal unsafe static std.aj* NodeKey(std.fy._Node* _Pnode)
 	{
-		std.aj* result = ppz(prg(_Pnode));
+		std.aj* result = AddressOf(prg(_Pnode));
 		return result;
 	}
 
-	internal unsafe static std.fy._Node** ppk(std.fy._Node* _Pnode)
+	internal unsafe static std.fy._Node** LeftNodeRef(std.fy._Node* _Pnode)
 	{
 		std.fy._Node** result = (std.fy._Node**)_Pnode;
 		return result;
@@ -1111,56 +1111,56 @@ internal partial class Module1
 
 	internal unsafe static std.ev.iterator* ppp(std.ev* s, std.ev.iterator* t, std.aj* _Keyval)
 	{
-		pnp(t, prj(s, _Keyval), s);
+		Construct(t, prj(s, _Keyval), s);
 		std.ev.iterator* result = t;
 		return result;
 	}
 
-	internal unsafe static std.fy._Node* ppt(std.fy._Node* _Pnode)
+	internal unsafe static std.fy._Node* TreeMax(std.fy._Node* _Pnode)
 	{
-		// Same boundary walk as pjj, applied to this list's nodes.
-		while (*ppi(*(std.fy._Node**)ppm(_Pnode)) == 0L)
+		// Same boundary walk as TreeMax, applied to this list's nodes.
+		while (*NilFlag(*(std.fy._Node**)RightNodeRef(_Pnode)) == 0L)
 		{
-			_Pnode = *(std.fy._Node**)ppm(_Pnode);
+			_Pnode = *(std.fy._Node**)RightNodeRef(_Pnode);
 		}
 		std.fy._Node* result = _Pnode;
 		return result;
 	}
 
-	internal unsafe static std.fy._Node* ppu(std.fy._Node* _Pnode)
+	internal unsafe static std.fy._Node* TreeMin(std.fy._Node* _Pnode)
 	{
-		while (*ppi(*(std.fy._Node**)ppk(_Pnode)) == 0L)
+		while (*NilFlag(*(std.fy._Node**)LeftNodeRef(_Pnode)) == 0L)
 		{
-			_Pnode = *(std.fy._Node**)ppk(_Pnode);
+			_Pnode = *(std.fy._Node**)LeftNodeRef(_Pnode);
 		}
 		std.fy._Node* result = _Pnode;
 		return result;
 	}
 
-	internal unsafe static std.aj* ppz(std.fs* _Val)
+	internal unsafe static std.aj* AddressOf(std.fs* _Val)
 	{
 		std.aj* result = (std.aj*)_Val;
 		return result;
 	}
 
-	internal unsafe static std.gb* pqb(std.gb* s)
+	internal unsafe static std.gb* DefaultConstruct(std.gb* s)
 	{
 		return s;
 	}
 
-	internal unsafe static void pqc(std.gd* s, std.fy._Node* _Ptr, ulong __unnamed001)
+	internal unsafe static void Deallocate(std.gd* s, std.fy._Node* _Ptr, ulong __unnamed001)
 	{
 		delete((void*)_Ptr);
 	}
 
-	internal unsafe static void pqd(std.gd* s, std.fy._Node* _Ptr)
+	internal unsafe static void DestroyNode(std.gd* s, std.fy._Node* _Ptr)
 	{
-		pta(_Ptr);
+		DestroyNode(_Ptr);
 	}
 
-	internal unsafe static std.ev.iterator* pnp(std.ev.iterator* s, std.fy._Node* _Pnode, std.ev* _Plist)
+	internal unsafe static std.ev.iterator* Construct(std.ev.iterator* s, std.fy._Node* _Pnode, std.ev* _Plist)
 	{
-		pqg((std.ev.const_iterator*)s, _Pnode, _Plist);
+		DefaultConstruct((std.ev.const_iterator*)s, _Pnode, _Plist);
 		return s;
 	}
 
@@ -1191,59 +1191,59 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std.bq* pql(std.bq* s)
+	internal unsafe static std.bq* DefaultConstruct(std.bq* s)
 	{
-		pqn((std.br*)s);
+		DefaultConstruct((std.br*)s);
 		return s;
 	}
 
-	internal unsafe static std.ge* pqm(std.ge* s)
+	internal unsafe static std.ge* DefaultConstruct(std.ge* s)
 	{
-		pqo((std.gf*)s);
+		DefaultConstruct((std.gf*)s);
 		return s;
 	}
 
-	internal unsafe static std.br* pqn(std.br* s)
+	internal unsafe static std.br* DefaultConstruct(std.br* s)
 	{
-		pgd((std._Iterator_base_aux*)s);
+		DefaultConstruct((std._Iterator_base_aux*)s);
 		return s;
 	}
 
-	internal unsafe static std.gf* pqo(std.gf* s)
+	internal unsafe static std.gf* DefaultConstruct(std.gf* s)
 	{
-		pgd((std._Iterator_base_aux*)s);
+		DefaultConstruct((std._Iterator_base_aux*)s);
 		return s;
 	}
 
-	internal unsafe static std.bi._Node* pqr(std.bl* s, ulong _Count)
+	internal unsafe static std.bi._Node* Allocate(std.bl* s, ulong _Count)
 	{
 		std.bi._Node* result = ptc(_Count, null);
 		return result;
 	}
 
-	internal unsafe static void pqs(std.bt* s, std.bi._Node** _Ptr, std.bi._Node** _Val)
+	internal unsafe static void ConstructNodePointer(std.bt* s, std.bi._Node** _Ptr, std.bi._Node** _Val)
 	{
-		ptd(_Ptr, _Val);
+		ConstructNodePointer(_Ptr, _Val);
 	}
 
-	internal unsafe static void pqt(std.bt* s, std.bi._Node** _Ptr)
+	internal unsafe static void DestroyNodePointer(std.bt* s, std.bi._Node** _Ptr)
 	{
-		pte(_Ptr);
+		DestroyNodePointer(_Ptr);
 	}
 
-	internal unsafe static std.bm._Node** pqv(std.bm._Node* _Pnode)
+	internal unsafe static std.bm._Node** LeftNodeRef(std.bm._Node* _Pnode)
 	{
 		std.bm._Node** result = (std.bm._Node**)_Pnode;
 		return result;
 	}
 
-	internal unsafe static std.bo._Node** pqx(std.bo._Node* _Pnode)
+	internal unsafe static std.bo._Node** LeftNodeRef(std.bo._Node* _Pnode)
 	{
 		std.bo._Node** result = (std.bo._Node**)_Pnode;
 		return result;
 	}
 
-	internal unsafe static std.aj* pra(std.bd* _Val)
+	internal unsafe static std.aj* AddressOf(std.bd* _Val)
 	{
 		std.aj* result = (std.aj*)_Val;
 		return result;
@@ -1257,14 +1257,14 @@ internal partial class Module1
 	}
 
 	[SpecialName]
-	internal unsafe static std.gb* pqb(std.gb* s, std.gb* t)
+	internal unsafe static std.gb* CopyConstruct(std.gb* s, std.gb* t)
 	{
 		return s;
 	}
 
-	internal unsafe static void prm(std.gh* s, std.fy._Node** _Ptr)
+	internal unsafe static void DestroyNodePointer(std.gh* s, std.fy._Node** _Ptr)
 	{
-		ptf(_Ptr);
+		DestroyNodePointer(_Ptr);
 	}
 
 	internal unsafe static std.ev.const_iterator* pro(std.ev.const_iterator* s)
@@ -1274,36 +1274,36 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std.bu* prq(std.bu* s)
+	internal unsafe static std.bu* DefaultConstruct(std.bu* s)
 	{
-		prs((std.bw*)s);
+		DefaultConstruct((std.bw*)s);
 		return s;
 	}
 
-	internal unsafe static std.bv* prr(std.bv* s)
+	internal unsafe static std.bv* DefaultConstruct(std.bv* s)
 	{
-		prt((std.bx*)s);
+		DefaultConstruct((std.bx*)s);
 		return s;
 	}
 
-	internal unsafe static std.bw* prs(std.bw* s)
+	internal unsafe static std.bw* DefaultConstruct(std.bw* s)
 	{
-		pgd((std._Iterator_base_aux*)s);
+		DefaultConstruct((std._Iterator_base_aux*)s);
 		return s;
 	}
 
-	internal unsafe static std.bx* prt(std.bx* s)
+	internal unsafe static std.bx* DefaultConstruct(std.bx* s)
 	{
-		pgd((std._Iterator_base_aux*)s);
+		DefaultConstruct((std._Iterator_base_aux*)s);
 		return s;
 	}
 
-	internal unsafe static void prw(std.bf* s, IndexItemPropertyContainer** _Ptr, IndexItemPropertyContainer** _Val)
+	internal unsafe static void Construct(std.bf* s, IndexItemPropertyContainer** _Ptr, IndexItemPropertyContainer** _Val)
 	{
-		pth(_Ptr, _Val);
+		Construct(_Ptr, _Val);
 	}
 
-	internal unsafe static ulong psf(std.gb* s)
+	internal unsafe static ulong MaxSize(std.gb* s)
 	{
 		// Allocator element limit for this node type. The zero guard ensures the limit is never
 		// below 1.
@@ -1312,13 +1312,13 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std.fy._Node* psg(std.gd* s, ulong _Count)
+	internal unsafe static std.fy._Node* Allocate(std.gd* s, ulong _Count)
 	{
 		std.fy._Node* result = ptj(_Count, null);
 		return result;
 	}
 
-	internal unsafe static ulong psl(std.bf* s)
+	internal unsafe static ulong MaxSize(std.bf* s)
 	{
 		// Limit for 8-byte pointer elements, so count × 8 stays within the 64-bit address range.
 		ulong num = 2305843009213693951uL;
@@ -1326,38 +1326,38 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std.bm._Node* psn(std.bm._Node* _Pnode)
+	internal unsafe static std.bm._Node* TreeMin(std.bm._Node* _Pnode)
 	{
-		// Walks the first-field links until prx flags the next node. It relies on a flagged
+		// Walks the first-field links until NilFlag flags the next node. It relies on a flagged
 		// sentinel to end the loop.
-		while (*prx(*(std.bm._Node**)pqv(_Pnode)) == 0L)
+		while (*NilFlag(*(std.bm._Node**)LeftNodeRef(_Pnode)) == 0L)
 		{
-			_Pnode = *(std.bm._Node**)pqv(_Pnode);
+			_Pnode = *(std.bm._Node**)LeftNodeRef(_Pnode);
 		}
 		std.bm._Node* result = _Pnode;
 		return result;
 	}
 
-	internal unsafe static void psr(std.gh* s, std.fy._Node** _Ptr, std.fy._Node** _Val)
+	internal unsafe static void ConstructNodePointer(std.gh* s, std.fy._Node** _Ptr, std.fy._Node** _Val)
 	{
-		ptm(_Ptr, _Val);
+		ConstructNodePointer(_Ptr, _Val);
 	}
 
-	internal unsafe static void psz(std.bi._Node* _Ptr)
+	internal unsafe static void DestroyNode(std.bi._Node* _Ptr)
 	{
 	}
 
-	internal unsafe static void pta(std.fy._Node* _Ptr)
+	internal unsafe static void DestroyNode(std.fy._Node* _Ptr)
 	{
-		pto(_Ptr, 0u);
+		DeletingDestruct(_Ptr, 0u);
 	}
 
-	internal unsafe static std.bt* ptb(std.bt* s, std.bf* t)
+	internal unsafe static std.bt* CopyConstruct(std.bt* s, std.bf* t)
 	{
 		return s;
 	}
 
-	internal unsafe static void ptd(std.bi._Node** _Ptr, std.bi._Node** _Val)
+	internal unsafe static void ConstructNodePointer(std.bi._Node** _Ptr, std.bi._Node** _Val)
 	{
 		void* @as = _Ptr;
 		std.bi._Node** ptr = (std.bi._Node**)@new(8uL, @as);
@@ -1373,20 +1373,20 @@ internal partial class Module1
 		}
 	}
 
-	internal unsafe static void pte(std.bi._Node** _Ptr)
+	internal unsafe static void DestroyNodePointer(std.bi._Node** _Ptr)
 	{
 	}
 
-	internal unsafe static void ptf(std.fy._Node** _Ptr)
+	internal unsafe static void DestroyNodePointer(std.fy._Node** _Ptr)
 	{
 	}
 
-	internal unsafe static std.bl* ptg(std.bl* s, std.bf* t)
+	internal unsafe static std.bl* CopyConstruct(std.bl* s, std.bf* t)
 	{
 		return s;
 	}
 
-	internal unsafe static void pth(IndexItemPropertyContainer** _Ptr, IndexItemPropertyContainer** _Val)
+	internal unsafe static void Construct(IndexItemPropertyContainer** _Ptr, IndexItemPropertyContainer** _Val)
 	{
 		void* @as = _Ptr;
 		IndexItemPropertyContainer** ptr = (IndexItemPropertyContainer**)@new(8uL, @as);
@@ -1402,12 +1402,12 @@ internal partial class Module1
 		}
 	}
 
-	internal unsafe static std.gh* pti(std.gh* s, std.gb* t)
+	internal unsafe static std.gh* CopyConstruct(std.gh* s, std.gb* t)
 	{
 		return s;
 	}
 
-	internal unsafe static std.bs* ptk(std.bs* s, std.bf* t)
+	internal unsafe static std.bs* CopyConstruct(std.bs* s, std.bf* t)
 	{
 		return s;
 	}
