@@ -1,10 +1,10 @@
 internal partial class Module1
 {
     /// <summary>
-    /// The result is 1 (allowed) or 0 (refused), based on the double that GetProtocolVersion returns for the
-    /// request. Each comparison is a strict "greater than". A value of exactly 12.1 therefore fails
-    /// the 12.1 tier, and exactly 14 fails the 14 tier. For example, 14.0 passes verb 53 in
-    /// namespace 4 but fails verb 55.
+    /// The result is 1 (allowed) or 0 (refused), based on the double that GetProtocolVersion
+    /// returns for the request. Each comparison is a strict "greater than". A value of exactly 12.1
+    /// therefore fails the 12.1 tier, and exactly 14 fails the 14 tier. For example, 14.0 passes
+    /// verb 53 in namespace 4 but fails verb 55.
     /// </summary>
     internal static unsafe int NamespaceIsSupported(AS_HTTPRequest* Request, int lNS, int lVerb)
     {
@@ -175,8 +175,8 @@ internal partial class Module1
     }
 
     /// <summary>
-    /// Bit 0 of s decides whether the block itself is freed after EventResponseDestruct runs. With the bit clear,
-    /// only the contents are destroyed. p is returned either way.
+    /// Bit 0 of s decides whether the block itself is freed after EventResponseDestruct runs. With
+    /// the bit clear, only the contents are destroyed. p is returned either way.
     /// </summary>
     internal static unsafe void* DeleteEventResponse(AS_EventResponse* p, uint s)
     {
@@ -308,7 +308,8 @@ internal partial class Module1
     }
 
     /// <summary>
-    /// Storage is updated only when StringEmpty returns false. Otherwise 0 is returned without calling UpdateDeviceFolderStorage_Ex.
+    /// Storage is updated only when StringEmpty returns false. Otherwise 0 is returned without
+    /// calling UpdateDeviceFolderStorage_Ex.
     /// </summary>
     internal static unsafe int UpdateDeviceFolderStorage(std.ah* storageRoot, sbyte* Postoffice, sbyte* Mailbox, sbyte* Folder, sbyte* DeviceID)
     {
@@ -321,8 +322,8 @@ internal partial class Module1
     }
 
     /// <summary>
-    /// Same rule as DeleteEventResponse: FolderSyncItemDestruct always runs, and bit 0 of s decides whether the memory
-    /// is freed.
+    /// Same rule as DeleteEventResponse: FolderSyncItemDestruct always runs, and bit 0 of s decides
+    /// whether the memory is freed.
     /// </summary>
     internal static unsafe void* DeleteFolderSyncItem(FOLDERSYNCITEMTYPE* p, uint s)
     {
@@ -353,23 +354,23 @@ internal partial class Module1
     /// </summary>
     internal static unsafe int IsEmptySyncKey(sbyte* SyncKey)
     {
-        int xIsEmptySyncKey;
+        int result;
         if (SyncKey != null)
         {
             if (*SyncKey == 0)
             {
-                xIsEmptySyncKey = 1;
+                result = 1;
             }
             else
             {
-                xIsEmptySyncKey = IsInitialSyncKey(SyncKey);
+                result = IsInitialSyncKey(SyncKey);
             }
         }
         else
         {
-            xIsEmptySyncKey = 1;
+            result = 1;
         }
-        return xIsEmptySyncKey;
+        return result;
     }
 
     internal static unsafe void ResetSyncCollection(SyncCollection* p)
@@ -537,8 +538,8 @@ internal partial class Module1
             sbyte* ptr = strchr(lpszHeaders, 32);
             if (ptr != null)
             {
-                // This is the byte offset of the pointer strchr returned. When it is 3, StringAssign receives
-                // the first 3 bytes of the headers.
+                // This is the byte offset of the pointer strchr returned. When it is 3,
+                // StringAssign receives the first 3 bytes of the headers.
                 int index = (int)(ptr - lpszHeaders);
                 // The unsigned subtraction accepts offsets 1 through 19 only. An offset of 0 wraps
                 // to a huge value and is rejected, so an empty prefix is never copied.
@@ -782,16 +783,16 @@ internal partial class Module1
         // The active file is removed before the move because MoveFileA fails when the destination
         // already exists.
         DeleteWithRetry(ActiveFileName, 1, 15);
-        int xApplyChanges;
+        int result;
         if (MoveWithRetry(TempFileName, ActiveFileName, 1, 15) == 0)
         {
-            xApplyChanges = 0;
+            result = 0;
         }
         else
         {
-            xApplyChanges = 1;
+            result = 1;
         }
-        return xApplyChanges;
+        return result;
     }
 
     /// <summary>
@@ -816,29 +817,20 @@ internal partial class Module1
     /// </summary>
     internal static unsafe int SessionExists(sbyte* Server, sbyte* Protocol, sbyte* IPAddress, int PortNumber, sbyte* szFileServer, sbyte* szFileProtocol, sbyte* szFileIPAddress, int FilePortNumber)
     {
-        int xSessionExists = 1;
+        int result = 1;
         if (*Server != 0 && _stricmp(szFileServer, Server) != 0)
         {
-            xSessionExists = 0;
+            result = 0;
         }
         else if (PortNumber != -1 && FilePortNumber != PortNumber)
         {
-            xSessionExists = 0;
+            result = 0;
         }
-        else if (*IPAddress != 0)
+        else if (*IPAddress != 0 && _stricmp(szFileIPAddress, IPAddress) != 0)
         {
-            int xSessionExists2;
-            if (_stricmp(szFileIPAddress, IPAddress) == 0)
-            {
-                xSessionExists2 = xSessionExists;
-            }
-            else
-            {
-                xSessionExists2 = 0;
-            }
-            xSessionExists = xSessionExists2;
+            result = 0;
         }
-        return xSessionExists;
+        return result;
     }
 
     internal static unsafe void FreeContainerProxy(std.qs* p)
@@ -875,12 +867,12 @@ internal partial class Module1
     /// </summary>
     internal static unsafe int DAV_IsRootFolderRequest(std.ah* VDir, sbyte* Request)
     {
-        int xDAV_IsRootFolderRequest = 1;
+        int result = 1;
         if (Request != null)
         {
-            xDAV_IsRootFolderRequest = RequestURLStartsWith(VDir, Request, true);
+            result = RequestURLStartsWith(VDir, Request, true);
         }
-        return xDAV_IsRootFolderRequest;
+        return result;
     }
 
     internal static unsafe int CALDAV_GetMailboxFromRequest(sbyte* Request, sbyte* Mailbox, int cbMailbox)
@@ -900,15 +892,15 @@ internal partial class Module1
     /// </summary>
     internal static unsafe int DeleteStoreItem(sbyte* Postoffice, sbyte* Mailbox, sbyte* Folder, sbyte* ItemID, int MessageClass)
     {
-        int xDeleteStoreItem = 0;
+        int result = 0;
         if (StoreFolder_Open(Postoffice, Mailbox, Folder, MessageClass, 1) != 0)
         {
-            xDeleteStoreItem = StoreFolder_DeleteItem(ItemID);
+            result = StoreFolder_DeleteItem(ItemID);
             StoreFolder_Save(1);
             Store_Save(1);
             StoreFolder_Close();
         }
-        return xDeleteStoreItem;
+        return result;
     }
 
     /// <summary>
@@ -918,12 +910,12 @@ internal partial class Module1
     /// </summary>
     internal static unsafe int CreateStoreItemsFromVCALENDAR(sbyte* Postoffice, sbyte* Mailbox, sbyte* Folder, sbyte* Data, int UpdateMode, sbyte* ItemID, sbyte** NewItemID, STOREINDEXTYPE* pStoreIndex, uint* dwLastModified)
     {
-        int xCreateStoreItemsFromVCALENDAR = CreateEventsFromVCALENDAR(Postoffice, Mailbox, Folder, Data, UpdateMode, ItemID, NewItemID, dwLastModified);
+        int result = CreateEventsFromVCALENDAR(Postoffice, Mailbox, Folder, Data, UpdateMode, ItemID, NewItemID, dwLastModified);
         if (HasTasksInCalendar(Data) != 0 && VTODO_GetStatus() != 0)
         {
-            xCreateStoreItemsFromVCALENDAR = ProcessStoreTasksFromVCALENDAR(Postoffice, Mailbox, Folder, Data, UpdateMode, ItemID, NewItemID, pStoreIndex, dwLastModified);
+            result = ProcessStoreTasksFromVCALENDAR(Postoffice, Mailbox, Folder, Data, UpdateMode, ItemID, NewItemID, pStoreIndex, dwLastModified);
         }
-        return xCreateStoreItemsFromVCALENDAR;
+        return result;
     }
 
     internal static unsafe int UtcTime2(tm* _Tm, long* _Time)
@@ -1134,7 +1126,8 @@ internal partial class Module1
 
     /// <summary>
     /// Each search starts after the replacement just made, so a replacement that holds the search
-    /// text is not found again. The loop ends when StringFind returns the value stored at StringNpos.
+    /// text is not found again. The loop ends when StringFind returns the value stored at
+    /// StringNpos.
     /// </summary>
     internal static unsafe void String_FindReplace(std.ah* source, std.ah* find, std.ah* replace)
     {
@@ -1151,8 +1144,8 @@ internal partial class Module1
     }
 
     /// <summary>
-    /// Returns null if allocation fails. If MessageCommandPackConstruct throws, the raw block is freed before the exception
-    /// is rethrown, so a failed construction leaks nothing.
+    /// Returns null if allocation fails. If MessageCommandPackConstruct throws, the raw block is
+    /// freed before the exception is rethrown, so a failed construction leaks nothing.
     /// </summary>
     internal static unsafe MESSAGECOMMANDPACK* MessageCommandPack_Alloc(int Context)
     {
