@@ -490,8 +490,8 @@ internal partial class Module1 {
         return result;
     }
     internal static unsafe PerSeatLicensingManager* DefaultConstruct(PerSeatLicensingManager* self) {
-        // DefaultConstruct runs on the object as a base-type value, so the manager must begin with that base
-        // layout.
+        // DefaultConstruct runs on the object as a base-type value, so the manager must begin with
+        // that base layout.
         DefaultConstruct((std.aj*)self);
         return self;
     }
@@ -735,8 +735,8 @@ internal partial class Module1 {
         return result;
     }
     internal static unsafe std.fx._Node* TreeMin(std.fx._Node* _Pnode) {
-        // The walk follows the node's first field, as NextNodeRef shows, until the next node's flag is
-        // nonzero.
+        // The walk follows the node's first field, as NextNodeRef shows, until the next node's flag
+        // is nonzero.
         while (*NilFlag(*LeftNodeRef(_Pnode)) == 0) {
             _Pnode = *LeftNodeRef(_Pnode);
         }
@@ -800,7 +800,8 @@ internal partial class Module1 {
         return result;
     }
     internal static unsafe std.kf._Node* TreeMin(std.kf._Node* _Pnode) {
-        // The walk follows the first-field link, as NextNodeRef shows, and stops before a flagged node.
+        // The walk follows the first-field link, as NextNodeRef shows, and stops before a flagged
+        // node.
         while (*NilFlag(*LeftNodeRef(_Pnode)) == 0) {
             _Pnode = *LeftNodeRef(_Pnode);
         }
@@ -952,8 +953,8 @@ internal partial class Module1 {
         DeletingDestruct(_Ptr, 0u);
     }
     internal static unsafe void* DeletingDestruct(std.aj* self, uint flags) {
-        // Destruct runs before any delete, so the object's resources are released while its memory is
-        // still valid.
+        // Destruct runs before any delete, so the object's resources are released while its memory
+        // is still valid.
         Destruct(self);
         if ((flags & 1u) != 0u) {
             delete((void*)self);

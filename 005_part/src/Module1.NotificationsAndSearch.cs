@@ -837,9 +837,9 @@ internal partial class Module1
     }
 
     /// <summary>
-    /// This walks down the child link returned by RightNodeRef until the value read through NilFlag is non-zero,
-    /// and returns the last node reached. The starting node must be a real node, not the end
-    /// marker.
+    /// This walks down the child link returned by RightNodeRef until the value read through NilFlag
+    /// is non-zero, and returns the last node reached. The starting node must be a real node, not
+    /// the end marker.
     /// </summary>
     internal unsafe static std.mi._Node* AbuseTreeMax(std.mi._Node* _Pnode)
     {

@@ -614,8 +614,8 @@ internal partial class Module1
     }
     internal static unsafe std.bo._Node* TreeMin(std.bo._Node* _Pnode)
     {
-        // Walks to the first node whose flag read through NilFlag is nonzero, using the link from NextNodeRef
-        // at each step. The loop ends only if such a node is reached.
+        // Walks to the first node whose flag read through NilFlag is nonzero, using the link from
+        // NextNodeRef at each step. The loop ends only if such a node is reached.
         while (*NilFlag(*(long*)LeftNodeRef(_Pnode)) == 0)
         {
             _Pnode = *(std.bo._Node**)LeftNodeRef(_Pnode);

@@ -324,9 +324,9 @@ internal partial class Module1
 
 	internal unsafe static std.du._Node* TreeMax(std.du._Node* _Pnode)
 	{
-		// Follows the link returned by RightNodeRef until the next node carries a nonzero flag from NilFlag.
-		// The walk stops on the last node before that flag. It assumes the chain ends at such a
-		// flagged node, or the loop would not end.
+		// Follows the link returned by RightNodeRef until the next node carries a nonzero flag from
+		// NilFlag. The walk stops on the last node before that flag. It assumes the chain ends at
+		// such a flagged node, or the loop would not end.
 		while (*NilFlag(*(std.du._Node**)RightNodeRef(_Pnode)) == 0L)
 		{
 			_Pnode = *(std.du._Node**)RightNodeRef(_Pnode);
