@@ -71,7 +71,7 @@ internal partial class Module1 {
         bool result = flag != 0;
         return result;
     }
-    internal static unsafe std.gt.iterator* puk(std.gt* self, std.gt.iterator* retval) {
+    internal static unsafe std.gt.iterator* Begin(std.gt* self, std.gt.iterator* retval) {
         // The iterator is built in the caller-supplied retval, and that same pointer is returned.
         Construct(retval, *pvn(self), self);
         std.gt.iterator* result = retval;
@@ -586,13 +586,13 @@ internal partial class Module1 {
         std.fx._Node** result = (std.fx._Node**)_Pnode;
         return result;
     }
-    internal static unsafe std.fo.iterator* qck(std.fo* self, std.fo.iterator* retval) {
+    internal static unsafe std.fo.iterator* Begin(std.fo* self, std.fo.iterator* retval) {
         // The iterator is built in the caller-supplied retval, and that same pointer is returned.
         Construct(retval, *qea(self), self);
         std.fo.iterator* result = retval;
         return result;
     }
-    internal static unsafe std.fo.iterator* qcl(std.fo* self, std.fo.iterator* retval, std.aj* _Keyval) {
+    internal static unsafe std.fo.iterator* Find(std.fo* self, std.fo.iterator* retval, std.aj* _Keyval) {
         // The iterator built from the lookup result is written into retval.
         Construct(retval, qdz(self, _Keyval), self);
         std.fo.iterator* result = retval;
@@ -694,7 +694,7 @@ internal partial class Module1 {
         std.kf._Node** result = (std.kf._Node**)_Pnode;
         return result;
     }
-    internal static unsafe std.jr.iterator* qfd(std.jr* self, std.jr.iterator* retval) {
+    internal static unsafe std.jr.iterator* Begin(std.jr* self, std.jr.iterator* retval) {
         Construct(retval, *qgb(self), self);
         std.jr.iterator* result = retval;
         return result;
@@ -966,7 +966,7 @@ internal partial class Module1 {
         uint* result = qiw(pqw(_Pnode));
         return result;
     }
-    internal static unsafe std.ba.iterator* qis(std.ba* self, std.ba.iterator* retval, uint* _Keyval) {
+    internal static unsafe std.ba.iterator* Find(std.ba* self, std.ba.iterator* retval, uint* _Keyval) {
         Construct(retval, qiv(self, _Keyval), self);
         std.ba.iterator* result = retval;
         return result;

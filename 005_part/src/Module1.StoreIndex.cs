@@ -426,7 +426,7 @@ internal partial class Module1
         MSXML2.IXMLDOMElement* result = *(MSXML2.IXMLDOMElement**)self;
         return result;
     }
-    internal static unsafe std.bb.iterator* rmh(std.bb* self, std.bb.iterator* retval)
+    internal static unsafe std.bb.iterator* Begin(std.bb* self, std.bb.iterator* retval)
     {
         Construct(retval, *(long*)rnj(self), self);
         std.bb.iterator* result = retval;

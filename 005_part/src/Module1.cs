@@ -230,7 +230,7 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std.dp.iterator* pho(std.dp* s, std.dp.iterator* t)
+	internal unsafe static std.dp.iterator* Begin(std.dp* s, std.dp.iterator* t)
 	{
 		// Wraps the node stored in the container's head slot as an iterator bound to this
 		// container.
@@ -239,7 +239,7 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std.dp.iterator* phq(std.dp* s, std.dp.iterator* t, std.aj* _Keyval)
+	internal unsafe static std.dp.iterator* Find(std.dp* s, std.dp.iterator* t, std.aj* _Keyval)
 	{
 		// Iterator to the node that pil chooses for the key. Whether that is a match or an
 		// insertion point depends on pil.
@@ -898,7 +898,7 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std.ba.iterator* pmz(std.ba* s, std.ba.iterator* t)
+	internal unsafe static std.ba.iterator* Begin(std.ba* s, std.ba.iterator* t)
 	{
 		Construct(t, *(std.bm._Node**)pox(s), s);
 		std.ba.iterator* result = t;
@@ -949,7 +949,7 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std.ev.iterator* pnk(std.ev* s, std.ev.iterator* t)
+	internal unsafe static std.ev.iterator* Begin(std.ev* s, std.ev.iterator* t)
 	{
 		Construct(t, *(std.fy._Node**)ppr(s), s);
 		std.ev.iterator* result = t;
@@ -1059,7 +1059,7 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std.bb.iterator* poz(std.bb* s, std.bb.iterator* t, std.aj* _Keyval)
+	internal unsafe static std.bb.iterator* Find(std.bb* s, std.bb.iterator* t, std.aj* _Keyval)
 	{
 		Construct(t, pqz(s, _Keyval), s);
 		std.bb.iterator* result = t;
@@ -1109,7 +1109,7 @@ internal partial class Module1
 		return result;
 	}
 
-	internal unsafe static std.ev.iterator* ppp(std.ev* s, std.ev.iterator* t, std.aj* _Keyval)
+	internal unsafe static std.ev.iterator* Find(std.ev* s, std.ev.iterator* t, std.aj* _Keyval)
 	{
 		Construct(t, prj(s, _Keyval), s);
 		std.ev.iterator* result = t;
